@@ -1,0 +1,34 @@
+Imports System.Data.OleDb
+Imports System.Drawing.Image
+Imports System.Data.Odbc
+Module dmdModule
+    ''' <summary>
+    ''' Connection strings shared by every form. SyncCyberSales reads the same names from
+    ''' My.Settings rather than from these fields.
+    ''' </summary>
+    Public _dbcon, _dbcon5, _dbcon6, _dbccp5, _dbccp5_alt, _dbccp6, _dbccp6_alt, _constring, _dbBackupSql As String
+    Public curMs, curSs As String
+    ''' <summary>
+    ''' _SALESMSG and preparedRpt are rebuilt on every call to DAILY_SALES. preparedRpt is
+    ''' _SALESMSG plus a version footer.
+    ''' </summary>
+    Public logMsg, _LOGMSG, _SALESMSG, preparedRpt, smsContact, emailBranch, emailMessage, dtrMsg, smsMsg As String
+    Public _userName, _userId, dtrUSER, dtrUSERNAME, _appuserid, _appusername, _type, _status, fconfirmpass, _log, fappuserid, fappusername, fappusertype, fappuserstatus, fappuserremarks, floggingstatus, newPass As String
+    Public f_name, f_address, f_towncity, f_telephone, f_owner, f_website, f_emailpass, f_email, f_first_use, f_business, f_cyber_cafe As String
+    Public f_login_no, loginAttempt As Integer
+    Public f_time_login As Int64
+    Public alart_access_status As String
+    Public alart_is_access As Integer
+    Public cyberOption, backupFolder As String
+    Public time_1, time_2, time_3, time_4, time_5, time_6, time_7, time_8 As DateTime
+    Public enable1, enable2, enable3, enable4, enable5, enable6, enable7, enable8, enableBackup As Integer
+    Public f_email_to, f_auto, f_report As String
+    Public backupTime As DateTime
+    Public ccp_fid, ccp_fuserid As String
+    ''' <summary>
+    ''' Filled by SyncCyberSales. net_amount = ccp_ftimecode - ccp_fdiscount + the three taxes.
+    ''' myNetSales is the report's net figure.
+    ''' </summary>
+    Public ccp_ftimecode, ccp_fdiscount, ccp_ftax1, ccp_ftax2, ccp_ftax3, net_amount, myNetSales As Double
+
+End Module

@@ -1,0 +1,654 @@
+Imports System.Data.SqlClient
+
+Partial Public Class frmMotherboard
+    Inherits System.Windows.Forms.Form
+
+#Region "Methods"
+
+
+#Region "Main Transaction"
+    Private Sub GET_OFFICE_DETAILS()
+        ' Reset drops every table left by an earlier Fill, so Tables(0) below holds only this
+        ' query's rows. Without it Fill would merge into the old table.
+        v11DataSet.Reset()
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbOFFICE"
+        v11DataAdapter.Fill(v11DataSet)
+        Dim dt4 As DataTable = v11DataSet.Tables(0)
+
+        ' Only exactly one office row is read. With zero or several rows every office field keeps
+        ' its earlier value.
+        If dt4.Rows.Count = 1 Then
+            ' Columns are read by position, not name, so the column order of tbOFFICE must not
+            ' change. Columns 10 to 12 and 14 are not read.
+            f_name = dt4.Rows(0).Item(1)
+            f_address = dt4.Rows(0).Item(2)
+            f_towncity = dt4.Rows(0).Item(3)
+            f_telephone = dt4.Rows(0).Item(4)
+            f_owner = dt4.Rows(0).Item(5)
+            f_website = dt4.Rows(0).Item(6)
+            f_email = dt4.Rows(0).Item(7)
+            f_login_no = dt4.Rows(0).Item(8)
+            floggingstatus = dt4.Rows(0).Item(9)
+            f_emailpass = dt4.Rows(0).Item(13)
+            ' The stored value is divided by 1000, so 30000 in the table gives 30.
+            f_time_login = (dt4.Rows(0).Item(15)) / 1000
+            f_business = dt4.Rows(0).Item(17)
+            f_cyber_cafe = dt4.Rows(0).Item(18)
+            f_first_use = dt4.Rows(0).Item(16)
+            'WE HAVE SHIFTED ALL THE END DATES TO ACTIVATION DATES 17 TO 16
+        End If
+        ' This runs even when the row count is not 1, so loginAttempt then takes whatever
+        ' f_login_no already held.
+        loginAttempt = f_login_no
+    End Sub
+
+    Private Sub GET_AUTO_SETTINGS()
+        'time, enable1, time_2, enable_time2, time_3, enable_time3, time_4, enable_time4, time_5, enable_time5, time_6, enable_time6, time_7, enable_time7
+        v11DataSet.Reset()
+        ' Reset above matters for the same reason as in GET_OFFICE_DETAILS. Tables(0) must be this
+        ' query's result.
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbAUTOEMAIL"
+        v11DataAdapter.Fill(v11DataSet)
+        Dim dt5 As DataTable = v11DataSet.Tables(0)
+
+        ' Only a single row is read. Otherwise all eight time and enable pairs and f_email_to keep
+        ' their earlier values.
+        If dt5.Rows.Count = 1 Then
+            ' Columns 0 to 15 are read as alternating time and enable pairs, with the recipient in
+            ' column 16. The table's column order must match.
+            time_1 = dt5.Rows(0).Item(0)
+            enable1 = dt5.Rows(0).Item(1)
+            time_2 = dt5.Rows(0).Item(2)
+            enable2 = dt5.Rows(0).Item(3)
+            time_3 = dt5.Rows(0).Item(4)
+            enable3 = dt5.Rows(0).Item(5)
+            time_4 = dt5.Rows(0).Item(6)
+            enable4 = dt5.Rows(0).Item(7)
+            time_5 = dt5.Rows(0).Item(8)
+            enable5 = dt5.Rows(0).Item(9)
+            time_6 = dt5.Rows(0).Item(10)
+            enable6 = dt5.Rows(0).Item(11)
+            time_7 = dt5.Rows(0).Item(12)
+            enable7 = dt5.Rows(0).Item(13)
+            time_8 = dt5.Rows(0).Item(14)
+            enable8 = dt5.Rows(0).Item(15)
+            f_email_to = dt5.Rows(0).Item(16)
+        End If
+        'enableBackup, backupFolder, backupTime
+        v11DataSet.Reset()
+        ' The second Reset is required here too, or Tables(0) would still be tbAUTOEMAIL.
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbAUTOBACKUP"
+        v11DataAdapter.Fill(v11DataSet)
+        Dim dt6 As DataTable = v11DataSet.Tables(0)
+
+        ' Backup settings change only when tbAUTOBACKUP holds exactly one row.
+        If dt6.Rows.Count = 1 Then
+            enableBackup = dt6.Rows(0).Item(0)
+            backupFolder = dt6.Rows(0).Item(1)
+            backupTime = dt6.Rows(0).Item(2)
+        End If
+
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Exit is passed straight to cmdDMB_Click on frmBravelioBar with this button's sender and
+        ' event args.
+        frmBravelioBar.cmdDMB_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Uses the accountType values 1 to 10. Any other value leaves every colour as it was, but the
+    ''' cyber block at the end still runs.
+    ''' </summary>
+    Private Sub HIGHLIGHT_ACCOUNT_CLICKED()
+        'HIGHLIGHT THE SELECTED ACCOUNT
+        'THIS MUST BE CALLED BY THE ACCOUNT CLICKED TO OPERATE
+        If accountType = 1 Then
+            'cyber clicked
+            cmdCyber.BackColor = Color.Cornsilk
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            ' chkE is lit only for expense (10) and chkM only for miscellaneous (9). Both stay
+            ' grey for every other service.
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+
+
+        ElseIf accountType = 2 Then
+            'printbw clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.Cornsilk
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 3 Then
+            'printc clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.Cornsilk
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 4 Then
+            'scanning clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.Cornsilk
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 5 Then
+            'typesetting clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.Cornsilk
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 6 Then
+            'binding clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.Cornsilk
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 7 Then
+            'laminating clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.Cornsilk
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 8 Then
+            'photocopy clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.Cornsilk
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.DarkGray
+        ElseIf accountType = 9 Then
+            'miscellaneous clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.Cornsilk
+            cmdExpense.BackColor = Color.DarkGray
+            chkE.BackColor = Color.DarkGray
+            chkM.BackColor = Color.Cornsilk
+        ElseIf accountType = 10 Then
+            'expense clicked
+            cmdCyber.BackColor = Color.DarkGray
+            cmdPrintBW.BackColor = Color.DarkGray
+            cmdPrintC.BackColor = Color.DarkGray
+            cmdScanning.BackColor = Color.DarkGray
+            cmdTypesetting.BackColor = Color.DarkGray
+            cmdBinding.BackColor = Color.DarkGray
+            cmdLaminating.BackColor = Color.DarkGray
+            cmdPhotocopy.BackColor = Color.DarkGray
+            cmdMiscellaneous.BackColor = Color.DarkGray
+            cmdExpense.BackColor = Color.Cornsilk
+            chkE.BackColor = Color.Cornsilk
+            chkM.BackColor = Color.DarkGray
+        End If
+
+        ' This runs after the colour branches, so in auto mode the cyber button shows AliceBlue
+        ' instead of Cornsilk even when cyber is selected. It shows AliceBlue whichever service is
+        ' chosen.
+        If cyberOption = "On" Then
+            'automatic
+            txtCyberAmount.Enabled = False
+            ' If cyberOption is neither "On" nor "Off", the amount box and the button text are
+            ' left untouched.
+            cmdCyber.BackColor = Color.AliceBlue
+            cmdCyber.Text = "Cyber  [Auto Enabled]"
+        ElseIf cyberOption = "Off" Then
+            'manual
+            txtCyberAmount.Enabled = True
+            cmdCyber.Text = "Cyber [Manual]"
+        End If
+    End Sub
+
+    Private Sub cmdCyber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 1
+        ' lov_id always equals accountType in every handler here. Cyber does not set tbTable or
+        ' tbTableFieldType, so they keep the last service's values.
+        lov_id = 1
+
+        picTransaction.Image = My.Resources.cyber
+
+        txtCyberUI.Text = fappuserid
+        txtCNote.Clear()
+
+        ' accountType must be set before this call, since the highlight reads it.
+        HIGHLIGHT_ACCOUNT_CLICKED()
+        If cyberOption = "On" Then
+            'automatic
+            txtCyberAmount.Enabled = False
+            cmdCyber.BackColor = Color.AliceBlue
+            ' Sales sync runs only when cyberOption is "On" and f_auto is "Yes" as well.
+            If f_auto = "Yes" Then
+                SyncCyberSales()
+            End If
+
+        ElseIf cyberOption = "Off" Then
+            'manual
+            txtCyberAmount.Enabled = True
+        End If
+        ' Every handler activates exactly one service and deactivates all the others. A new
+        ' service needs its DEACTIVATE call added to every handler.
+        ACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        txtCyberAmount.Clear()
+        txtCyberID.Clear()
+        txtCyberUI.Clear()
+        ' Each handler resets its own date box to the current time.
+        dateCyber.Text = Now
+
+        ' The discount, tax, net and txtCostPI fields are shared by all services, so they are
+        ' cleared on every switch.
+        clearDiscountTaxNet()
+        txtCostPI.Clear()
+    End Sub
+
+    Private Sub cmdPrintBW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_PRINTBWTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 2
+        ' tbTable and tbTableFieldType are always set as a pair naming one table and its type
+        ' field. Changing one without the other would mismatch them.
+        tbTable = "tbPRINTBWTYPE"
+        tbTableFieldType = "fprintbwtype"
+        lov_id = 2
+
+        picTransaction.Image = My.Resources.printbw
+        txtPrintBWUI.Text = fappuserid
+
+        ' This is called after accountType, tbTable and lov_id are all assigned for the new
+        ' service.
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        ACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        txtPrintBWUI.Clear()
+        txtPrintBWpages.Clear()
+        ' Paid services start with the note "Cherished Customer". Miscellaneous starts with
+        ' "Normal" instead.
+        txtPrintBWNote.Text = "Cherished Customer"
+        txtPrintBWID.Clear()
+        txtPrintBWcostperpage.Clear()
+        txtPrintBWAmount.Clear()
+        ' The type list loaded by GET_PRINTBWTYPE stays filled, but no type is shown until one is
+        ' picked.
+        cmbPrintBWType.Text = ""
+        datePrintBW.Text = Now
+
+        clearDiscountTaxNet()
+        txtCostPI.Clear()
+    End Sub
+
+    Private Sub cmdPrintC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_PRINTCTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 3
+        ' This follows the same pattern as print BW: the price-type table and field pair, then
+        ' lov_id set to the same value as accountType.
+        tbTable = "tbPRINTCTYPE"
+        tbTableFieldType = "fprintctype"
+        lov_id = 3
+
+        picTransaction.Image = My.Resources.printc
+        txtPrintCUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        ACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        datePrintC.Text = Now
+        cmbPrintCType.Text = ""
+        txtPrintCAmount.Clear()
+        txtPrintCcostperpage.Clear()
+        txtPrintCID.Clear()
+        txtPrintCNote.Text = "Cherished Customer"
+        txtPrintCpages.Clear()
+        txtPrintCUI.Clear()
+
+        clearDiscountTaxNet()
+        txtCostPI.Clear()
+    End Sub
+    Private Sub cmdScanning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_SCANTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 4
+        ' The scan prices come from tbSCANTYPE, and fscantype is its type field.
+        tbTable = "tbSCANTYPE"
+        tbTableFieldType = "fscantype"
+        lov_id = 4
+
+        picTransaction.Image = My.Resources.scanning
+        txtScanUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        ACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateScan.Text = Now
+
+        txtScanUI.Clear()
+        txtScanNote.Text = "Cherished Customer"
+        txtScanItems.Clear()
+        txtScanID.Clear()
+        txtScanCostPerItem.Clear()
+        txtScanAmount.Clear()
+        cmbScanType.Text = ""
+
+        txtCostPI.Clear()
+        clearDiscountTaxNet()
+    End Sub
+    Private Sub cmdTypesetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_TYPESETTINGTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 5
+        ' The field name here is ftypesetting, without the "type" suffix that the other services
+        ' use.
+        tbTable = "tbTYPESETTINGTYPE"
+        tbTableFieldType = "ftypesetting"
+        lov_id = 5
+
+        picTransaction.Image = My.Resources.typesetting
+        txtTSUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        ACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateTS.Text = Now
+
+        txtTSUI.Clear()
+        txtTSPages.Clear()
+        txtTSNote.Text = "Cherished Customer"
+        txtTSID.Clear()
+        txtTSCostPerPage.Clear()
+        txtTSAmount.Clear()
+        cmbTSType.Text = ""
+
+        txtCostPI.Clear()
+
+        clearDiscountTaxNet()
+    End Sub
+    Private Sub cmdBinding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_BINDINGTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 6
+        tbTable = "tbBINDINGTYPE"
+        tbTableFieldType = "fbindingtype"
+        lov_id = 6
+
+        picTransaction.Image = My.Resources.binding
+        txtBUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        ACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateB.Text = Now
+
+        cmbBType.Text = ""
+        txtBUI.Clear()
+        txtBNote.Text = "Cherished Customer"
+        txtBItems.Clear()
+        txtBID.Clear()
+        txtBCostPerItem.Clear()
+        txtBAmount.Clear()
+
+
+        txtCostPI.Clear()
+        clearDiscountTaxNet()
+    End Sub
+    Private Sub cmdLaminating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_LAMINATINGTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 7
+        ' The table and field use the stem LAMINATE, not LAMINATING.
+        tbTable = "tbLAMINATETYPE"
+        tbTableFieldType = "flaminatetype"
+        lov_id = 7
+
+        picTransaction.Image = My.Resources.laminating
+        txtLUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        ACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateL.Text = Now
+
+        cmbLType.Text = ""
+        txtLUI.Clear()
+        txtLNote.Text = "Cherished Customer"
+        txtLItems.Clear()
+        txtLID.Clear()
+        txtLCostPerItem.Clear()
+        txtLAmount.Clear()
+        txtCostPI.Clear()
+        clearDiscountTaxNet()
+    End Sub
+    Private Sub cmdPhotocopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_PHOTOCOPYTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 8
+        tbTable = "tbPHOTOCOPYTYPE"
+        tbTableFieldType = "fphotocopytype"
+        lov_id = 8
+
+        picTransaction.Image = My.Resources.photocopy
+        txtPUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        ACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateP.Text = Now
+
+
+        cmbPType.Text = ""
+        txtPAmount.Clear()
+        txtPCostPerPage.Clear()
+        txtPID.Clear()
+        txtPNote.Text = "Cherished Customer"
+        txtPPages.Clear()
+        txtPUI.Clear()
+
+        txtCostPI.Clear()
+        clearDiscountTaxNet()
+    End Sub
+    Private Sub cmdMiscellaneous_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'we generate the bartype at the setting frame
+        GET_MISCELLANEOUSTYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 9
+        ' The field name is fmisc, the shortened form.
+        tbTable = "tbMISCELLANEOUSTYPE"
+        tbTableFieldType = "fmisc"
+        lov_id = 9
+
+        picTransaction.Image = My.Resources.miscellaneous
+        txtMUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        ACTIVATE_MISCELLANEOUS_FIELDS()
+        DEACTIVATE_EXPENSE_FIELDS()
+
+        dateM.Text = Now
+
+        cmbMType.Text = ""
+        txtMAmount.Clear()
+        txtMID.Clear()
+        txtMUI.Clear()
+        txtNoItems.Clear()
+        ' chkM is unchecked on each entry to miscellaneous, even though the highlight lights its
+        ' background.
+        chkM.Checked = False
+        txtCostPI.Clear()
+        ' Miscellaneous uses "Normal" as its starting note, unlike the other services.
+        txtMNote.Text = "Normal"
+        clearDiscountTaxNet()
+    End Sub
+#End Region
+
+
+#End Region
+
+End Class
