@@ -30,5 +30,12 @@ Module dmdModule
     ''' myNetSales is the report's net figure.
     ''' </summary>
     Public ccp_ftimecode, ccp_fdiscount, ccp_ftax1, ccp_ftax2, ccp_ftax3, net_amount, myNetSales As Double
+    Public f_cyber, f_prtbw, f_prtc, f_scan, f_ts, f_bind, f_lam, f_pc, f_misc, f_exp As String
+    Public ft_cyber, ft_prtbw, ft_prtc, ft_scan, ft_ts, ft_bind, ft_lam, ft_pc, ft_misc, ft_exp As String
+    Public f_appuser, f_curr, f_log, f_offx, f_myshop, f_myshoptype, f_stock, f_discount, f_tax, f_plbs, fuser_grp As String
+    Public lov_id, rd_selected, accountTypeSettings, typeLov_ID, misctypeid, expensetypeid, myshoptypeid As Integer
+    Public pdtName, account_type, BRAVELIO_MONEY_BAG_CLIENT, postTransactionDate As String
+    Public pdtCostPerItem, postTransactionAmount As Double
+    Public stock_switch, stockid_switch, postTransaction, closefm As Boolean
 
 End Module

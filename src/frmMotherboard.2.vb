@@ -3,4 +3,8 @@ Partial Public Class frmMotherboard
 
 #Region " Windows Form Designer generated code "
 #End Region
+    Private accountType As Integer
+    Private tbTable, tbTableFieldType As String
+    Private printtypeid, scantypeid, tstypeid, bindtypeid, lamtypeid, phototypeid As Integer
+    Private printbwID, printcID, scanID, tsID, bindID, lamID, photoID, miscID, expenseID As String
 End Class

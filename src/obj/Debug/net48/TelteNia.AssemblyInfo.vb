@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("TelteNia"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+f52db48ce1164fdf6fd16a18fd4ae8049afd2543"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+bd171997db8fca57507fc4373f9c51c4213bb8c7"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("TelteNia"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("TelteNia"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")> 
