@@ -16,10 +16,8 @@ Partial Public Class frmReport
         cmbMyShopType.Text = "< Select My Shop Type >"
         cmbFinancials.Text = "< Select Report to run >"
         cmbSelectReport.Text = "< Select Report to Run >"
-        ' The text is day-month-year. It is read as intended only where the current culture parses
-        ' that order.
-        dateFrom.Text = Now.Day & "-" & Now.Month & "-" & Now().Year & " " & "12:00:00 AM"
-        dateTo.Text = Now.Day & "-" & Now.Month & "-" & Now().Year & " " & "11:59:59 PM"
+        dateFrom.Value = Today
+        dateTo.Value = Today.AddDays(1).AddSeconds(-1)
         frmLoad = False
         ' Runs after the lists and dates are filled, so the form is already populated whether or
         ' not the sync finishes.

@@ -9,11 +9,11 @@ Public Class frmSendManuelSales
     ''' </summary>
     Private Sub SendManuelSales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         v11Connection.ConnectionString = My.Settings._dbcon
-        ' Setting Text also sets Value. Queries later splice Text, which follows CustomFormat
+        ' Setting Value also sets Text. Queries later splice Text, which follows CustomFormat
         ' dd-MMM-yy, so only the date reaches the SQL. The times show only through Value in the
         ' report header.
-        dateFrom.Text = Now.Day & "-" & Now.Month & "-" & Now.Year & " 12:00:00 AM"
-        dateTo.Text = Now.Day & "-" & Now.Month & "-" & Now.Year & " 11:59:59 PM"
+        dateFrom.Value = Today
+        dateTo.Value = Today.AddDays(1).AddSeconds(-1)
 
         'get autosettings
         GET_AUTO_SETTINGS()
