@@ -40,4 +40,53 @@ Partial Public Class frmMotherboard
     Private Sub cmdSendManualReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendManualReport.Click, SendSalesSummaryToolStripMenuItem.Click
         frmSendManuelSales.Show()
     End Sub
+
+    Private Sub cmdStockGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStockGroup.Click
+        OPEN_STOCK_LOV(17)
+    End Sub
+
+    Private Sub cmdStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStock.Click
+        OPEN_STOCK_LOV(14)
+    End Sub
+
+    Private Sub cmdProducts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProducts.Click
+        OPEN_STOCK_LOV(13)
+    End Sub
+
+    Private Sub cmdStockPriceChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStockPriceChange.Click
+        OPEN_STOCK_LOV(20)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the stock look-up in the given optionLOV mode: 17 stock groups, 14 stock IDs, 13
+    ''' products, 20 price change batches.
+    ''' </summary>
+    Private Sub OPEN_STOCK_LOV(ByVal mode As Integer)
+        accountTypeSettings = mode
+        Dim flov As New optionLOV
+        flov.ShowDialog()
+    End Sub
+
+    Private Sub MyShop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMyShop.Click, MyShopToolStripMenuItem.Click
+        frmReport.Show()
+        frmReport.radioMyShop.Checked = True
+    End Sub
+
+    ''' <summary>
+    ''' Saves a copy of the program's database where the user picks, starting in the backup folder.
+    ''' </summary>
+    Private Sub ManageDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManageDatabaseToolStripMenuItem.Click
+        SaveFileDialog.InitialDirectory = backupFolder
+        SaveFileDialog.FileName = "TelteNia " & Format(Now, "dd-MM-yyyy") & IO.Path.GetExtension(v11Connection.DataSource)
+        If SaveFileDialog.ShowDialog() = DialogResult.OK Then
+            IO.File.Copy(v11Connection.DataSource, SaveFileDialog.FileName, True)
+            MsgBox("The database has been saved to " & SaveFileDialog.FileName, MsgBoxStyle.Information, "Manage Database")
+        End If
+    End Sub
+
+    Private Sub cmdLicenseInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLicenseInfo.Click
+        MsgBox("License status: " & trialStatus & vbCrLf & "Start date: " & startDate & vbCrLf & "Trial days: " & trialDays & vbCrLf & _
+               "Current day: " & currentDay & vbCrLf & "Sessions per day: " & sessionsPerDay & vbCrLf & _
+               "Current session: " & currentSession & vbCrLf & "Total sessions: " & totalSessions, MsgBoxStyle.Information, "License Info")
+    End Sub
 End Class

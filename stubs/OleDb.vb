@@ -18,7 +18,7 @@ Namespace Global.System.Data.OleDb
         Inherits Component
 
         Friend ReadOnly Db As New SqliteConnection()
-        Private _connectionString As String
+        Private _connectionString, _dataSource As String
 
         ' Data Source names the file: |DataDirectory| and relative paths are read against the data
         ' folder; Provider and the other keys are Jet's and are ignored.
@@ -37,8 +37,16 @@ Namespace Global.System.Data.OleDb
                 Next
                 file = Regex.Replace(file, "\|DataDirectory\|", Function(m) dir, RegexOptions.IgnoreCase)
                 file = IO.Path.Combine(dir, file.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                _dataSource = file
                 Db.ConnectionString = "Data Source=" & file & ";FailIfMissing=True"
             End Set
+        End Property
+
+        ' The database file the connection names.
+        Public ReadOnly Property DataSource As String
+            Get
+                Return _dataSource
+            End Get
         End Property
 
         Public ReadOnly Property State As ConnectionState
