@@ -14,7 +14,7 @@ Module Support
     Private WithEvents closer As Timer
 
     Function RepoFile(ByVal rel As String) As String
-        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim d As New DirectoryInfo(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location))
         Do Until File.Exists(Path.Combine(d.FullName, "src", "TelteNia.sql"))
             d = d.Parent
         Loop
