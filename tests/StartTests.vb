@@ -24,4 +24,26 @@ Public Class StartTests
         Assert.Null(fappuserid)
         Assert.Equal(1, Application.OpenForms.Count)
     End Sub
+
+    <Fact>
+    Public Sub OpenersOpenReportsUserGroupsAndManualSales()
+        SignIn()
+        Dim main As frmMotherboard = Global.TelteNia.My.MyProject.Forms.frmMotherboard
+        main.cmdReport.PerformClick()
+        main.cmdUserGroup.PerformClick()
+        main.cmdSendManualReport.PerformClick()
+        Assert.True(Global.TelteNia.My.MyProject.Forms.frmReport.Visible)
+        Assert.True(Global.TelteNia.My.MyProject.Forms.frmUserGroup.Visible)
+        Assert.True(Global.TelteNia.My.MyProject.Forms.frmSendManuelSales.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ExitHidesTheMainWindowAndTheBarBringsItBack()
+        SignIn()
+        Dim main As frmMotherboard = Global.TelteNia.My.MyProject.Forms.frmMotherboard
+        main.cmdExit.PerformClick()
+        Assert.False(main.Visible)
+        Global.TelteNia.My.MyProject.Forms.frmBravelioBar.cmdDMB.PerformClick()
+        Assert.True(main.Visible)
+    End Sub
 End Class
