@@ -646,6 +646,189 @@ Partial Public Class frmMotherboard
         txtMNote.Text = "Normal"
         clearDiscountTaxNet()
     End Sub
+    Private Sub cmdExpense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExpense.Click
+        'we generate the bartype at the setting frame
+        GET_EXPENSETYPE()
+        'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
+        accountType = 10
+        tbTable = "tbEXPENSETYPE"
+        tbTableFieldType = "fexpense"
+        lov_id = 10
+
+        picTransaction.Image = My.Resources.expense
+        txtEUI.Text = fappuserid
+
+        HIGHLIGHT_ACCOUNT_CLICKED()
+
+
+        DEACTIVATE_CYBER_FIELDS()
+        DEACTIVATE_PRINTBW_FIELDS()
+        DEACTIVATE_PRINTC_FIELDS()
+        DEACTIVATE_SCANNING_FIELDS()
+        DEACTIVATE_TYPESETTING_FIELDS()
+        DEACTIVATE_BINDING_FIELDS()
+        DEACTIVATE_LAMINATING_FIELDS()
+        DEACTIVATE_PHOTOCOPY_FIELDS()
+        DEACTIVATE_MISCELLANEOUS_FIELDS()
+        ACTIVATE_EXPENSE_FIELDS()
+
+        dateE.Text = Now
+
+        cmbEType.Text = ""
+        txtEAmount.Clear()
+        txtEID.Clear()
+        txtEUI.Clear()
+        txtNoItems.Clear()
+        chkE.Checked = False
+        txtCostPI.Clear()
+        txtENote.Text = "Normal"
+        clearDiscountTaxNet()
+    End Sub
+
+    ''' <summary>
+    ''' The boxes of service k (accountType 1 cyber ... 10 expense) in one order: ID, type list,
+    ''' cost per page or item, pages or items, amount, note, date, user. Nothing where the service
+    ''' has no such box.
+    ''' </summary>
+    Private Function SERVICE_FIELDS(ByVal k As Integer) As Control()
+        Select Case k
+            Case 1 : Return New Control() {txtCyberID, Nothing, Nothing, Nothing, txtCyberAmount, txtCNote, dateCyber, txtCyberUI}
+            Case 2 : Return New Control() {txtPrintBWID, cmbPrintBWType, txtPrintBWcostperpage, txtPrintBWpages, txtPrintBWAmount, txtPrintBWNote, datePrintBW, txtPrintBWUI}
+            Case 3 : Return New Control() {txtPrintCID, cmbPrintCType, txtPrintCcostperpage, txtPrintCpages, txtPrintCAmount, txtPrintCNote, datePrintC, txtPrintCUI}
+            Case 4 : Return New Control() {txtScanID, cmbScanType, txtScanCostPerItem, txtScanItems, txtScanAmount, txtScanNote, dateScan, txtScanUI}
+            Case 5 : Return New Control() {txtTSID, cmbTSType, txtTSCostPerPage, txtTSPages, txtTSAmount, txtTSNote, dateTS, txtTSUI}
+            Case 6 : Return New Control() {txtBID, cmbBType, txtBCostPerItem, txtBItems, txtBAmount, txtBNote, dateB, txtBUI}
+            Case 7 : Return New Control() {txtLID, cmbLType, txtLCostPerItem, txtLItems, txtLAmount, txtLNote, dateL, txtLUI}
+            Case 8 : Return New Control() {txtPID, cmbPType, txtPCostPerPage, txtPPages, txtPAmount, txtPNote, dateP, txtPUI}
+            Case 9 : Return New Control() {txtMID, cmbMType, Nothing, Nothing, txtMAmount, txtMNote, dateM, txtMUI}
+            Case 10 : Return New Control() {txtEID, cmbEType, Nothing, Nothing, txtEAmount, txtENote, dateE, txtEUI}
+        End Select
+        Return New Control(7) {}
+    End Function
+
+    ''' <summary>
+    ''' Shows or hides the boxes of service k. Enabled is left alone, so the cyber amount keeps what
+    ''' the auto/manual logic set. "Per item?" is offered only with its own service.
+    ''' </summary>
+    Private Sub SHOW_SERVICE_FIELDS(ByVal k As Integer, ByVal show As Boolean)
+        For Each c As Control In SERVICE_FIELDS(k)
+            If c IsNot Nothing Then c.Visible = show
+        Next
+        If k = 9 Then chkM.Checked = False : chkM.Enabled = show
+        If k = 10 Then chkE.Checked = False : chkE.Enabled = show
+    End Sub
+    Private Sub ACTIVATE_CYBER_FIELDS()
+        SHOW_SERVICE_FIELDS(1, True)
+    End Sub
+    Private Sub DEACTIVATE_CYBER_FIELDS()
+        SHOW_SERVICE_FIELDS(1, False)
+    End Sub
+    Private Sub ACTIVATE_PRINTBW_FIELDS()
+        SHOW_SERVICE_FIELDS(2, True)
+    End Sub
+    Private Sub DEACTIVATE_PRINTBW_FIELDS()
+        SHOW_SERVICE_FIELDS(2, False)
+    End Sub
+    Private Sub ACTIVATE_PRINTC_FIELDS()
+        SHOW_SERVICE_FIELDS(3, True)
+    End Sub
+    Private Sub DEACTIVATE_PRINTC_FIELDS()
+        SHOW_SERVICE_FIELDS(3, False)
+    End Sub
+    Private Sub ACTIVATE_SCANNING_FIELDS()
+        SHOW_SERVICE_FIELDS(4, True)
+    End Sub
+    Private Sub DEACTIVATE_SCANNING_FIELDS()
+        SHOW_SERVICE_FIELDS(4, False)
+    End Sub
+    Private Sub ACTIVATE_TYPESETTING_FIELDS()
+        SHOW_SERVICE_FIELDS(5, True)
+    End Sub
+    Private Sub DEACTIVATE_TYPESETTING_FIELDS()
+        SHOW_SERVICE_FIELDS(5, False)
+    End Sub
+    Private Sub ACTIVATE_BINDING_FIELDS()
+        SHOW_SERVICE_FIELDS(6, True)
+    End Sub
+    Private Sub DEACTIVATE_BINDING_FIELDS()
+        SHOW_SERVICE_FIELDS(6, False)
+    End Sub
+    Private Sub ACTIVATE_LAMINATING_FIELDS()
+        SHOW_SERVICE_FIELDS(7, True)
+    End Sub
+    Private Sub DEACTIVATE_LAMINATING_FIELDS()
+        SHOW_SERVICE_FIELDS(7, False)
+    End Sub
+    Private Sub ACTIVATE_PHOTOCOPY_FIELDS()
+        SHOW_SERVICE_FIELDS(8, True)
+    End Sub
+    Private Sub DEACTIVATE_PHOTOCOPY_FIELDS()
+        SHOW_SERVICE_FIELDS(8, False)
+    End Sub
+    Private Sub ACTIVATE_MISCELLANEOUS_FIELDS()
+        SHOW_SERVICE_FIELDS(9, True)
+    End Sub
+    Private Sub DEACTIVATE_MISCELLANEOUS_FIELDS()
+        SHOW_SERVICE_FIELDS(9, False)
+    End Sub
+    Private Sub ACTIVATE_EXPENSE_FIELDS()
+        SHOW_SERVICE_FIELDS(10, True)
+    End Sub
+    Private Sub DEACTIVATE_EXPENSE_FIELDS()
+        SHOW_SERVICE_FIELDS(10, False)
+    End Sub
+
+    ''' <summary>
+    ''' Refills a service's type list with the names in column 0 of the query.
+    ''' </summary>
+    Private Sub FILL_TYPE_LIST(ByVal cmb As ComboBox, ByVal query As String)
+        cmb.Items.Clear()
+        v11DataSet.Reset()
+        v11DataAdapter.SelectCommand.CommandText = query
+        v11DataAdapter.Fill(v11DataSet)
+        Dim tbl As DataTable
+        tbl = v11DataSet.Tables(0)
+        Dim numRows As Integer = tbl.Rows.Count
+        Dim i As Integer
+        For i = 0 To numRows - 1
+            cmb.Items.Add(Convert.ToString(tbl.Rows(i)(0)))
+        Next
+    End Sub
+    Private Sub GET_PRINTBWTYPE()
+        FILL_TYPE_LIST(cmbPrintBWType, "SELECT fprintbwtype FROM tbPRINTBWTYPE")
+    End Sub
+    Private Sub GET_PRINTCTYPE()
+        FILL_TYPE_LIST(cmbPrintCType, "SELECT fprintctype FROM tbPRINTCTYPE")
+    End Sub
+    Private Sub GET_SCANTYPE()
+        FILL_TYPE_LIST(cmbScanType, "SELECT fscantype FROM tbSCANTYPE")
+    End Sub
+    Private Sub GET_TYPESETTINGTYPE()
+        FILL_TYPE_LIST(cmbTSType, "SELECT ftypesetting FROM tbTYPESETTINGTYPE")
+    End Sub
+    Private Sub GET_BINDINGTYPE()
+        FILL_TYPE_LIST(cmbBType, "SELECT fbindingtype FROM tbBINDINGTYPE")
+    End Sub
+    Private Sub GET_LAMINATINGTYPE()
+        FILL_TYPE_LIST(cmbLType, "SELECT flaminatetype FROM tbLAMINATETYPE")
+    End Sub
+    Private Sub GET_PHOTOCOPYTYPE()
+        FILL_TYPE_LIST(cmbPType, "SELECT fphotocopytype FROM tbPHOTOCOPYTYPE")
+    End Sub
+    Private Sub GET_MISCELLANEOUSTYPE()
+        FILL_TYPE_LIST(cmbMType, "SELECT fmisc FROM tbMISCELLANEOUSTYPE")
+    End Sub
+    Private Sub GET_EXPENSETYPE()
+        FILL_TYPE_LIST(cmbEType, "SELECT fexpense FROM tbEXPENSETYPE")
+    End Sub
+
+    Private Sub clearDiscountTaxNet()
+        txtDiscount.Clear()
+        txtTax.Clear()
+        txtdname.Clear()
+        txttname.Clear()
+        txtNetTotal.Clear()
+    End Sub
 #End Region
 
 

@@ -396,4 +396,20 @@ Partial Public Class frmMotherboard
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' True when the type's flocked in tbTable (its name in tbTableFieldType) is "Yes"; no row,
+    ''' False.
+    ''' </summary>
+    Private Function isLocked(ByVal typeName As String) As Boolean
+        v11DataSet.Reset()
+        v11DataAdapter.SelectCommand.CommandText = "SELECT flocked FROM " & tbTable & " WHERE " & tbTableFieldType & "= ?"
+        v11DataAdapter.SelectCommand.Parameters.Clear()
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", typeName)
+        v11DataAdapter.Fill(v11DataSet)
+        v11DataAdapter.SelectCommand.Parameters.Clear()
+        Dim tbl As DataTable = v11DataSet.Tables(0)
+        If tbl.Rows.Count = 0 Then Return False
+        Return Convert.ToString(tbl.Rows(0)(0)) = "Yes"
+    End Function
 End Class
