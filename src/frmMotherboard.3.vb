@@ -90,7 +90,7 @@ Partial Public Class frmMotherboard
 
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         ' Exit is passed straight to cmdDMB_Click on frmBravelioBar with this button's sender and
         ' event args.
         frmBravelioBar.cmdDMB_Click(sender, e)
@@ -266,7 +266,7 @@ Partial Public Class frmMotherboard
         End If
     End Sub
 
-    Private Sub cmdCyber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCyber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCyber.Click
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
         accountType = 1
         ' lov_id always equals accountType in every handler here. Cyber does not set tbTable or
@@ -318,7 +318,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
     End Sub
 
-    Private Sub cmdPrintBW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrintBW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintBW.Click
         'we generate the bartype at the setting frame
         GET_PRINTBWTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -365,7 +365,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
     End Sub
 
-    Private Sub cmdPrintC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrintC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintC.Click
         'we generate the bartype at the setting frame
         GET_PRINTCTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -406,7 +406,7 @@ Partial Public Class frmMotherboard
         clearDiscountTaxNet()
         txtCostPI.Clear()
     End Sub
-    Private Sub cmdScanning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdScanning_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdScanning.Click
         'we generate the bartype at the setting frame
         GET_SCANTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -445,7 +445,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
         clearDiscountTaxNet()
     End Sub
-    Private Sub cmdTypesetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTypesetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTypesetting.Click
         'we generate the bartype at the setting frame
         GET_TYPESETTINGTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -487,7 +487,7 @@ Partial Public Class frmMotherboard
 
         clearDiscountTaxNet()
     End Sub
-    Private Sub cmdBinding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBinding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBinding.Click
         'we generate the bartype at the setting frame
         GET_BINDINGTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -526,7 +526,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
         clearDiscountTaxNet()
     End Sub
-    Private Sub cmdLaminating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLaminating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLaminating.Click
         'we generate the bartype at the setting frame
         GET_LAMINATINGTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -564,7 +564,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
         clearDiscountTaxNet()
     End Sub
-    Private Sub cmdPhotocopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPhotocopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPhotocopy.Click
         'we generate the bartype at the setting frame
         GET_PHOTOCOPYTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc
@@ -604,7 +604,7 @@ Partial Public Class frmMotherboard
         txtCostPI.Clear()
         clearDiscountTaxNet()
     End Sub
-    Private Sub cmdMiscellaneous_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMiscellaneous_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMiscellaneous.Click
         'we generate the bartype at the setting frame
         GET_MISCELLANEOUSTYPE()
         'CYBER TAKES 1 AS NO, PRINTBW TAKES 2, PRINTC TAKES 3, etc

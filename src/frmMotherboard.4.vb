@@ -1,7 +1,7 @@
 Partial Public Class frmMotherboard
     Inherits Form
 
-    Private Sub cmdAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddNew.Click
         Try
             If accountType = 1 Then                                                                                                 '============================ Cyber Account selected ============================
                 If f_cyber = "Yes" Then
@@ -31,6 +31,7 @@ Partial Public Class frmMotherboard
                 csaletype = "Manual" 'do not change!
                 If workemp.Rows.Count > 0 Then 'update record
                     cyberid = Convert.ToString(workemp.Rows(0)(0))
+                    txtCyberID.Text = cyberid
 
                     v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbCYBER SET ftimecode='" & Val(txtCyberAmount.Text) & "',fnettotal='" & Val(txtCyberAmount.Text) & "', fnote='" & csaletype & "', fdate='" & dateCyber.Value.Date & "', fdiscount='" & 0 & "', ftax='" & 0 & "', fuserid='" & fappuserid & "' WHERE fid= '" & cyberid & "'"
                     v11Connection.Open()
@@ -412,4 +413,113 @@ Partial Public Class frmMotherboard
         If tbl.Rows.Count = 0 Then Return False
         Return Convert.ToString(tbl.Rows(0)(0)) = "Yes"
     End Function
+
+    ''' <summary>
+    ''' Choosing a type sets the service's type id and, for the priced services, its price per page
+    ''' or item in the cost box; the amount follows.
+    ''' </summary>
+    Private Sub cmbType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrintBWType.SelectedIndexChanged, cmbPrintCType.SelectedIndexChanged, cmbScanType.SelectedIndexChanged, cmbTSType.SelectedIndexChanged, cmbBType.SelectedIndexChanged, cmbLType.SelectedIndexChanged, cmbPType.SelectedIndexChanged, cmbMType.SelectedIndexChanged, cmbEType.SelectedIndexChanged
+        ' A refill or a cleared list leaves no type picked.
+        If sender.SelectedIndex < 0 Then Exit Sub
+        v11DataSet.Reset()
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM " & tbTable & " WHERE " & tbTableFieldType & "= ?"
+        v11DataAdapter.SelectCommand.Parameters.Clear()
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", sender.Text)
+        v11DataAdapter.Fill(v11DataSet)
+        v11DataAdapter.SelectCommand.Parameters.Clear()
+        Dim tbl As DataTable = v11DataSet.Tables(0)
+        If tbl.Rows.Count = 0 Then Exit Sub
+        Dim typeid As Integer = Convert.ToInt16(tbl.Rows(0)(0))
+        Select Case accountType
+            Case 2, 3 : printtypeid = typeid
+            Case 4 : scantypeid = typeid
+            Case 5 : tstypeid = typeid
+            Case 6 : bindtypeid = typeid
+            Case 7 : lamtypeid = typeid
+            Case 8 : phototypeid = typeid
+            Case 9 : misctypeid = typeid
+            Case 10 : expensetypeid = typeid
+        End Select
+        If accountType < 9 Then
+            SERVICE_FIELDS(accountType)(2).Text = Convert.ToString(tbl.Rows(0)(Choose(accountType - 1, "fprintperpage", "fprintperpage", "fscanperpage", "ftypesettingperpage", "fbindingperpage", "flaminateperpage", "fprintperpage")))
+            txtPages_TextChanged(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Amount = pages or items times the price per page or item. Miscellaneous and expense work it
+    ''' out from txtNoItems and txtCostPI only while "Per item?" is ticked. The net total follows.
+    ''' </summary>
+    Private Sub txtPages_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrintBWpages.TextChanged, txtPrintCpages.TextChanged, txtScanItems.TextChanged, txtTSPages.TextChanged, txtBItems.TextChanged, txtLItems.TextChanged, txtPPages.TextChanged, txtNoItems.TextChanged, txtCostPI.TextChanged
+        If accountType < 2 Then Exit Sub
+        Dim f() As Control = SERVICE_FIELDS(accountType)
+        If accountType < 9 Then
+            f(4).Text = Val(f(3).Text) * Val(f(2).Text)
+        ElseIf (accountType = 9 And chkM.Checked) Or (accountType = 10 And chkE.Checked) Then
+            f(4).Text = Val(txtNoItems.Text) * Val(txtCostPI.Text)
+        End If
+        txtNetTotal.Text = Val(f(4).Text) - Val(txtDiscount.Text) + Val(txtTax.Text)
+    End Sub
+
+    ''' <summary>
+    ''' "Per item?": the cost per item is typed and the amount is worked out; unticked, the amount
+    ''' is typed.
+    ''' </summary>
+    Private Sub chkPerItem_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkM.CheckedChanged, chkE.CheckedChanged
+        txtCostPI.ReadOnly = Not (chkM.Checked Or chkE.Checked)
+        txtMAmount.ReadOnly = chkM.Checked
+        txtEAmount.ReadOnly = chkE.Checked
+        txtPages_TextChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves on: pages or items to the note, the miscellaneous or expense amount to the number
+    ''' of items, that to the cost per item while "Per item?" is ticked, and the note to Add New.
+    ''' </summary>
+    Private Sub txtEntry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPrintBWpages.KeyDown, txtPrintBWNote.KeyDown, txtPrintCpages.KeyDown, txtPrintCNote.KeyDown, txtScanItems.KeyDown, txtScanNote.KeyDown, txtTSPages.KeyDown, txtTSNote.KeyDown, txtBItems.KeyDown, txtBNote.KeyDown, txtLItems.KeyDown, txtLNote.KeyDown, txtPPages.KeyDown, txtPNote.KeyDown, txtMAmount.KeyDown, txtEAmount.KeyDown, txtNoItems.KeyDown
+        If e.KeyCode <> Keys.Enter Or accountType < 2 Then Exit Sub
+        e.SuppressKeyPress = True
+        Dim f() As Control = SERVICE_FIELDS(accountType)
+        If sender Is f(5) Then
+            cmdAddNew.Focus()
+        ElseIf sender Is f(4) Then
+            txtNoItems.Focus()
+        ElseIf sender Is txtNoItems And Not txtCostPI.ReadOnly Then
+            txtCostPI.Focus()
+        Else
+            f(5).Focus()
+        End If
+    End Sub
+
+    Private Sub cmdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdi.Click
+        MsgBox("Tick ""Per item?"" for a miscellaneous or expense entry, then type the number of items and the cost per item. The amount is worked out for you.", MsgBoxStyle.Information, "Per item")
+    End Sub
+
+    ''' <summary>
+    ''' Discount and tax: the button opens its menu; the menu opens only for a group whose f_discount
+    ''' or f_tax is "Yes"; its item asks for the name and amount, and the net total follows.
+    ''' </summary>
+    Private Sub cmdDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiscount.Click, cmdTax.Click
+        If sender Is cmdDiscount Then
+            cmenuDiscount.Show(cmdDiscount, 0, cmdDiscount.Height)
+        Else
+            cmenuTax.Show(cmdTax, 0, cmdTax.Height)
+        End If
+    End Sub
+    Private Sub cmenuDiscount_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmenuDiscount.Opening, cmenuTax.Opening
+        If If(sender Is cmenuDiscount, f_discount, f_tax) <> "Yes" Then
+            MsgBox("You are not privileged to do this task. Contact the administrator for any assistance.", MsgBoxStyle.Exclamation, If(sender Is cmenuDiscount, "Apply discount", "Apply tax"))
+            e.Cancel = True
+        End If
+    End Sub
+    Private Sub ApplyDiscountTax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click, ToolStripMenuItem8.Click
+        If sender Is ToolStripMenuItem9 Then
+            txtdname.Text = InputBox("Discount name:", "Apply discount", txtdname.Text)
+            txtDiscount.Text = Val(InputBox("Discount amount:", "Apply discount", txtDiscount.Text))
+        Else
+            txttname.Text = InputBox("Tax name:", "Apply tax", txttname.Text)
+            txtTax.Text = Val(InputBox("Tax amount:", "Apply tax", txtTax.Text))
+        End If
+        txtNetTotal.Text = Val(SERVICE_FIELDS(accountType)(4)?.Text) - Val(txtDiscount.Text) + Val(txtTax.Text)
+    End Sub
 End Class

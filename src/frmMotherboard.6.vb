@@ -4,7 +4,7 @@ Partial Public Class frmMotherboard
     ''' <summary>
     ''' Query button handler; searches stored transactions and refreshes the shown results.
     ''' </summary>
-    Private Sub cmdQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuery.Click
         SearchTransact()
 
         SearchTransact()
@@ -67,5 +67,33 @@ Partial Public Class frmMotherboard
             Case 9 : miscID = sid : misctypeid = r(2)
             Case 10 : expenseID = sid : expensetypeid = r(2)
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' "Search for an item": the type names sold under the current service (lov_id); the pick
+    ''' selects that type.
+    ''' </summary>
+    Private Sub cmdLov_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLov.Click
+        rd_selected = 1
+        pdtName = ""
+        Dim flov As New single_lov
+        flov.ShowDialog()
+        If pdtName <> "" And accountType > 1 Then SERVICE_FIELDS(accountType)(1).Text = pdtName
+    End Sub
+
+    ''' <summary>
+    ''' "Search for expense or miscellaneous type": optionLOV in mode 9 or 10; the pick selects that
+    ''' type.
+    ''' </summary>
+    Private Sub cmdme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdme.Click
+        If accountType < 9 Then
+            MsgBox("Select the Miscellaneous or Expense account first.", MsgBoxStyle.Exclamation, "No Account selected")
+            Exit Sub
+        End If
+        accountTypeSettings = accountType
+        pdtName = ""
+        Dim flov As New optionLOV
+        flov.ShowDialog()
+        If pdtName <> "" Then SERVICE_FIELDS(accountType)(1).Text = pdtName
     End Sub
 End Class

@@ -7,7 +7,7 @@ Imports System.Data.OleDb
 Partial Public Class frmMotherboard
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
         Try
             Dim flogmsg As String
             Dim famt As Double
