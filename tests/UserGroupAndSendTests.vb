@@ -74,4 +74,15 @@ Public Class UserGroupAndSendTests
         Assert.Equal(preparedRpt, shown.txtReport.Text)
         Assert.Contains("60", shown.txtReport.Text)
     End Sub
+
+    <Fact>
+    Public Sub EasySelectSetsEveryRight()
+        Dim f As frmUserGroup = OpenUserGroups()
+        f.cmbEasySelect.Text = "Deselect All"
+        Assert.Equal("No", f.cmbCyber.Text)
+        Assert.Equal("No", f.cmbReport.Text)
+        f.cmbEasySelect.Text = "Select All"
+        Assert.Equal("Yes", f.cmbCyber.Text)
+        Assert.Equal("Yes", f.cmbReport.Text)
+    End Sub
 End Class
