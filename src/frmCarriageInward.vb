@@ -41,7 +41,7 @@ Public Class frmCarriageInward
 
     Private Sub frmCarriageInward_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        dateStockTransaction.Text = Now.Date
+        dateStockTransaction.Value = Now.Date
 
     End Sub
 End Class
