@@ -108,8 +108,8 @@ Partial Public Class frmReport
             v11DataAdapter.InsertCommand.CommandText = cmd
             v11DataAdapter.InsertCommand.Parameters.Clear()
             v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fstockid", fstockid(i))
-            v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fst", fst(i))
             v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fuserid", fuserid(i))
+            v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fst", fst(i))
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()

@@ -71,7 +71,7 @@ Partial Public Class frmReport
             For ctr As Integer = 0 To (recNo - 1)
                 v11DataAdapter.InsertCommand.CommandText = "INSERT INTO rptLOG(flogid,fuserid,factivity,famtinvolved,ftime,fdate)" &
                 "VALUES(? , ?, ?, ?, ?, ?)"
-                BindParameters(v11DataAdapter.InsertCommand, iLogID(ctr), iuserid(ctr), iactivity(ctr), iamtinvolved(ctr), idate(ctr), iTime(ctr))
+                BindParameters(v11DataAdapter.InsertCommand, iLogID(ctr), iuserid(ctr), iactivity(ctr), iamtinvolved(ctr), iTime(ctr), idate(ctr))
                 ' Each insert opens and closes the connection and commits on its own. A failure
                 ' partway leaves the earlier rows in the report table.
                 v11Connection.Open()
@@ -132,8 +132,8 @@ Partial Public Class frmReport
             ifstockamt(ctr) = Convert.ToDouble(tbl.Rows(ctr).Item(4))
             ifreorderlevel(ctr) = Convert.ToInt64(tbl.Rows(ctr).Item(5))
             idate(ctr) = Convert.ToDateTime(tbl.Rows(ctr).Item(6))
-            ifuserid(ctr) = Convert.ToString(tbl.Rows(ctr).Item(7))
-            iST(ctr) = Convert.ToString(tbl.Rows(ctr).Item(8))
+            ifuserid(ctr) = Convert.ToString(tbl.Rows(ctr).Item(8))
+            iST(ctr) = Convert.ToString(tbl.Rows(ctr).Item(7))
 
             ' Equal counts qualify. For example, remaining 5 with level 5 is copied.
             If (ifstockremaining(ctr) <= ifreorderlevel(ctr)) Then
@@ -144,8 +144,8 @@ Partial Public Class frmReport
                 fstockamt(ir) = Convert.ToDouble(tbl.Rows(ctr).Item(4))
                 freorderlevel(ir) = Convert.ToInt64(tbl.Rows(ctr).Item(5))
                 fdate(ir) = Convert.ToDateTime(tbl.Rows(ctr).Item(6))
-                fuserid(ir) = Convert.ToString(tbl.Rows(ctr).Item(7))
-                fst(ir) = Convert.ToString(tbl.Rows(ctr).Item(8))
+                fuserid(ir) = Convert.ToString(tbl.Rows(ctr).Item(8))
+                fst(ir) = Convert.ToString(tbl.Rows(ctr).Item(7))
                 ' ir counts the matches and packs them at the front of the f arrays. Entries from
                 ' ir onward stay unset and are never inserted.
                 ir += 1
