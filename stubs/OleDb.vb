@@ -2,7 +2,8 @@
 ' program calls, handing the work to SQLite through Mono.Data.Sqlite. The connection string's Data Source
 ' names the SQLite file. The Jet SQL the program writes is translated: #date# literals, DELETE * FROM,
 ' positional ? parameters. Dates are stored as sortable text 'yyyy-MM-dd HH:mm:ss', whether they come as
-' Date values, #…# literals, or text in the current culture's short-date form or the pickers' dd-MMM-yy.
+' Date values, #…# literals, or text in the current culture's short-date form or the pickers' dd-MMM-yy;
+' text that is a number in the culture's grouped form (FormatNumber's 1,234.50) is stored as the number.
 Imports System.ComponentModel
 Imports System.Globalization
 Imports System.Text.RegularExpressions
@@ -136,13 +137,21 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ' Text that is a date, or a LIKE pattern with a date between its % marks, in the sortable form;
-        ' in a pattern a date without a time stands for the whole day. Any other text is kept as it is.
+        ' in a pattern a date without a time stands for the whole day. Other text goes on to NumberText.
         Private Shared Function DateText(ByVal s As String) As String
             Dim core As String = s.Trim("%"c)
             Dim d As Date
             Dim timed As Boolean
-            If core = "" OrElse Not TryDate(core, d, timed) Then Return s
+            If core = "" OrElse Not TryDate(core, d, timed) Then Return NumberText(s)
             Return s.Replace(core, d.ToString(If(timed OrElse core = s, SORTABLE, "yyyy-MM-dd"), CultureInfo.InvariantCulture))
+        End Function
+
+        ' A number grouped as the culture writes it ("1,234.50"), which Jet reads into a number
+        ' column, in plain form; SQLite would keep it as text. Any other text is kept as it is.
+        Private Shared Function NumberText(ByVal s As String) As String
+            Dim f As NumberFormatInfo = CultureInfo.CurrentCulture.NumberFormat
+            If Not Regex.IsMatch(s, "^-?\d{1,3}(" & Regex.Escape(f.NumberGroupSeparator) & "\d{3})+(" & Regex.Escape(f.NumberDecimalSeparator) & "\d+)?$") Then Return s
+            Return Double.Parse(s, NumberStyles.Number, f).ToString(CultureInfo.InvariantCulture)
         End Function
 
         ' Only the exact forms the program writes: the culture's short date (CStr of a Date) or the
