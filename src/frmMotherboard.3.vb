@@ -310,7 +310,7 @@ Partial Public Class frmMotherboard
         txtCyberID.Clear()
         txtCyberUI.Clear()
         ' Each handler resets its own date box to the current time.
-        dateCyber.Text = Now
+        dateCyber.Value = Now
 
         ' The discount, tax, net and txtCostPI fields are shared by all services, so they are
         ' cleared on every switch.
@@ -359,7 +359,7 @@ Partial Public Class frmMotherboard
         ' The type list loaded by GET_PRINTBWTYPE stays filled, but no type is shown until one is
         ' picked.
         cmbPrintBWType.Text = ""
-        datePrintBW.Text = Now
+        datePrintBW.Value = Now
 
         clearDiscountTaxNet()
         txtCostPI.Clear()
@@ -394,7 +394,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        datePrintC.Text = Now
+        datePrintC.Value = Now
         cmbPrintCType.Text = ""
         txtPrintCAmount.Clear()
         txtPrintCcostperpage.Clear()
@@ -432,7 +432,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateScan.Text = Now
+        dateScan.Value = Now
 
         txtScanUI.Clear()
         txtScanNote.Text = "Cherished Customer"
@@ -473,7 +473,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateTS.Text = Now
+        dateTS.Value = Now
 
         txtTSUI.Clear()
         txtTSPages.Clear()
@@ -512,7 +512,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateB.Text = Now
+        dateB.Value = Now
 
         cmbBType.Text = ""
         txtBUI.Clear()
@@ -552,7 +552,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateL.Text = Now
+        dateL.Value = Now
 
         cmbLType.Text = ""
         txtLUI.Clear()
@@ -590,7 +590,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateP.Text = Now
+        dateP.Value = Now
 
 
         cmbPType.Text = ""
@@ -631,7 +631,7 @@ Partial Public Class frmMotherboard
         ACTIVATE_MISCELLANEOUS_FIELDS()
         DEACTIVATE_EXPENSE_FIELDS()
 
-        dateM.Text = Now
+        dateM.Value = Now
 
         cmbMType.Text = ""
         txtMAmount.Clear()
@@ -672,7 +672,7 @@ Partial Public Class frmMotherboard
         DEACTIVATE_MISCELLANEOUS_FIELDS()
         ACTIVATE_EXPENSE_FIELDS()
 
-        dateE.Text = Now
+        dateE.Value = Now
 
         cmbEType.Text = ""
         txtEAmount.Clear()

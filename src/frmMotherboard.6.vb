@@ -20,21 +20,21 @@ Partial Public Class frmMotherboard
         Dim k As Integer = Array.IndexOf(New String() {"CY", "PB", "PC", "SC", "TS", "BI", "LA", "PH", "MC", "DB"}, UCase(Microsoft.VisualBasic.Left(sid, 2))) + 1
         Dim tbl As DataTable = Nothing
         If k > 0 Then
-            Dim sw() As Button = {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense}
-            sw(k - 1).PerformClick()
             v11DataSet.Reset()
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM " & Choose(k, "tbCYBER", "tbPRINTBW", "tbPRINTC", "tbSCAN", "tbTYPESETTING", "tbBINDING", "tbLAMINATE", "tbPHOTOCOPY", "tbMISCELLANEOUS", "tbEXPENSE") & " WHERE fid= ?"
             v11DataAdapter.SelectCommand.Parameters.Clear()
             v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", sid)
             v11DataAdapter.Fill(v11DataSet)
             v11DataAdapter.SelectCommand.Parameters.Clear()
-            tbl = v11DataSet.Tables(0)
+            tbl = v11DataSet.Tables(0).Copy()
         End If
         If tbl Is Nothing OrElse tbl.Rows.Count = 0 Then
             MsgBox("No sales record found with ID: " & sid, MsgBoxStyle.Exclamation, "Search")
             Exit Sub
         End If
 
+        Dim sw() As Button = {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense}
+        sw(k - 1).PerformClick()
         Dim r As DataRow = tbl.Rows(0)
         Dim f() As Control = SERVICE_FIELDS(k)
         ' ID, note, date and user share their names in every sales table; the amount is column 1.
