@@ -71,7 +71,12 @@ Module Support
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible Then
                 Captions.Add(f.Text)
-                If OnModal IsNot Nothing Then OnModal(f) Else f.Close()
+                Try
+                    If OnModal IsNot Nothing Then OnModal(f) Else f.Close()
+                Catch ex As Exception
+                    Captions.Add(ex.Message)
+                    f.Close()
+                End Try
             End If
         Next
     End Sub
