@@ -27,6 +27,7 @@ Partial Public Class frmMotherboard
         If _tbCYBEROPTION.Rows.Count = 1 Then
             cyberOption = Convert.ToString(_tbCYBEROPTION.Rows(0)(0))
         End If
+        NotifyCyberSales.Visible = (cyberOption = "On")
     End Sub
 
     Private Sub cmdReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReport.Click, GeneralReportsToolStripMenuItem.Click

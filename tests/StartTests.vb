@@ -38,12 +38,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ExitHidesTheMainWindowAndTheBarBringsItBack()
-        SignIn()
+    Public Sub ExitHidesTheMainWindowAndTheBarBringsItBackAndClosingTheBarEnds()
+        Dim login As frmLoading = SignIn()
         Dim main As frmMotherboard = Global.TelteNia.My.MyProject.Forms.frmMotherboard
         main.cmdExit.PerformClick()
         Assert.False(main.Visible)
         Global.TelteNia.My.MyProject.Forms.frmBravelioBar.cmdDMB.PerformClick()
         Assert.True(main.Visible)
+        Global.TelteNia.My.MyProject.Forms.frmBravelioBar.Close()
+        Assert.True(login.IsDisposed)
     End Sub
 End Class

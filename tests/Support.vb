@@ -88,7 +88,7 @@ Module Support
         Next
         FreshDatabase()
         WatchModals()
-        Dim login As New frmLoading
+        Dim login As frmLoading = Global.TelteNia.My.MyProject.Forms.frmLoading
         login.Show()
         login.txtUserID.Text = user
         login.txtPassword.Text = password
