@@ -50,4 +50,12 @@ Public Class ModuleButtonTests
         Assert.Contains("Manage Database", Captions)
         Assert.Equal("before the copy", Query("SELECT factivity FROM tbLOG", "copy.db").Rows(0)(0))
     End Sub
+
+    <Fact>
+    Public Sub MyShopOpensTheReportWindowOnTheShopReports()
+        SignIn()
+        Global.TelteNia.My.MyProject.Forms.frmMotherboard.cmdMyShop.PerformClick()
+        Assert.True(Global.TelteNia.My.MyProject.Forms.frmReport.Visible)
+        Assert.True(Global.TelteNia.My.MyProject.Forms.frmReport.radioMyShop.Checked)
+    End Sub
 End Class
