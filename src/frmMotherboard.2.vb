@@ -7,6 +7,7 @@ Partial Public Class frmMotherboard
     Private tbTable, tbTableFieldType As String
     Private printtypeid, scantypeid, tstypeid, bindtypeid, lamtypeid, phototypeid As Integer
     Private printbwID, printcID, scanID, tsID, bindID, lamID, photoID, miscID, expenseID As String
+    Private inMyShop As Boolean
 
     Private Sub frmMotherboard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         v11Connection.ConnectionString = My.Settings._dbcon
@@ -17,6 +18,7 @@ Partial Public Class frmMotherboard
         'disply office details
         GET_OFFICE_DETAILS()
         BRAVELIO_MONEY_BAG_CLIENT = f_name
+        SHOW_MY_SHOP(False)
     End Sub
 
     Private Sub GET_CYBER_OPTION()
@@ -68,9 +70,22 @@ Partial Public Class frmMotherboard
         flov.ShowDialog()
     End Sub
 
-    Private Sub MyShop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMyShop.Click, MyShopToolStripMenuItem.Click
-        frmReport.Show()
-        frmReport.radioMyShop.Checked = True
+    ''' <summary>
+    ''' "Go to my shop" and the My Shop menu item switch the panel to the shop; "Point of Sales (POS)"
+    ''' and "Go to my shop" clicked again switch it back to the ten sales services.
+    ''' </summary>
+    Private Sub MyShop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMyShop.Click, MyShopToolStripMenuItem.Click, cmdPOS.Click
+        SHOW_MY_SHOP(sender Is MyShopToolStripMenuItem Or (sender Is cmdMyShop And Not inMyShop))
+    End Sub
+
+    Private Sub SHOW_MY_SHOP(ByVal shop As Boolean)
+        inMyShop = shop
+        For Each c As Control In New Control() {cmdPOS, cmdStockGroup, cmdStock, cmdProducts, cmdStockPriceChange, cmdDiscounts, cmdTaxes}
+            c.Visible = shop
+        Next
+        For Each c As Control In New Control() {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense, chkM, chkE}
+            c.Visible = Not shop
+        Next
     End Sub
 
     ''' <summary>

@@ -499,11 +499,12 @@ Partial Public Class frmMotherboard
     ''' Discount and tax: the button opens its menu; the menu opens only for a group whose f_discount
     ''' or f_tax is "Yes"; its item asks for the name and amount, and the net total follows.
     ''' </summary>
-    Private Sub cmdDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiscount.Click, cmdTax.Click
-        If sender Is cmdDiscount Then
-            cmenuDiscount.Show(cmdDiscount, 0, cmdDiscount.Height)
+    Private Sub cmdDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiscount.Click, cmdTax.Click, cmdDiscounts.Click, cmdTaxes.Click
+        Dim b As Control = CType(sender, Control)
+        If sender Is cmdDiscount Or sender Is cmdDiscounts Then
+            cmenuDiscount.Show(b, 0, b.Height)
         Else
-            cmenuTax.Show(cmdTax, 0, cmdTax.Height)
+            cmenuTax.Show(b, 0, b.Height)
         End If
     End Sub
     Private Sub cmenuDiscount_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmenuDiscount.Opening, cmenuTax.Opening

@@ -16,6 +16,7 @@ Public Class ModuleButtonTests
                       End If
                       m.Close()
                   End Sub
+        Global.TelteNia.My.MyProject.Forms.frmMotherboard.cmdMyShop.PerformClick()
         Global.TelteNia.My.MyProject.Forms.frmMotherboard.cmdStockGroup.PerformClick()
         Assert.Equal(17, accountTypeSettings)
         Assert.Equal({"Paper", "Pens"}, listed.ToArray())
@@ -52,10 +53,16 @@ Public Class ModuleButtonTests
     End Sub
 
     <Fact>
-    Public Sub MyShopOpensTheReportWindowOnTheShopReports()
+    Public Sub ButtonsAMouseReachesFollowMyShopAndPOS()
         SignIn()
-        Global.TelteNia.My.MyProject.Forms.frmMotherboard.cmdMyShop.PerformClick()
-        Assert.True(Global.TelteNia.My.MyProject.Forms.frmReport.Visible)
-        Assert.True(Global.TelteNia.My.MyProject.Forms.frmReport.radioMyShop.Checked)
+        Dim m As frmMotherboard = Global.TelteNia.My.MyProject.Forms.frmMotherboard
+        Dim reached = Function(b As Control) m.GetChildAtPoint(New Drawing.Point(b.Left + b.Width \ 2, b.Top + b.Height \ 2), GetChildAtPointSkip.Invisible)
+        For Each b As Control In New Control() {m.cmdCyber, m.cmdPrintBW, m.cmdPrintC, m.cmdScanning, m.cmdTypesetting, m.cmdBinding, m.cmdLaminating, m.cmdPhotocopy, m.cmdMiscellaneous, m.cmdExpense}
+            Assert.Same(b, reached(b))
+        Next
+        m.cmdMyShop.PerformClick()
+        Assert.Same(m.cmdPOS, reached(m.cmdCyber))
+        m.cmdPOS.PerformClick()
+        Assert.Same(m.cmdCyber, reached(m.cmdCyber))
     End Sub
 End Class
