@@ -150,7 +150,7 @@ Partial Public Class frmReport
 
     ''' <summary>
     ''' Opening stock as of dateFrom is the opening-stock amounts dated on or before dateFrom, plus
-    ''' purchases dated on or before dateFrom. For example, 400 + 150 = 550, added onto fopenStock.
+    ''' purchases dated before dateFrom. For example, 400 + 150 = 550, added onto fopenStock.
     ''' </summary>
     Private Function getOpeningstock() As Double
         v11DataSet.Reset()
@@ -170,9 +170,7 @@ Partial Public Class frmReport
         '--------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        ' This query uses the same on-or-before-dateFrom cutoff as the opening-stock query above,
-        ' so both parts are measured at the same point in time.
-        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate <= #" & dateFrom.Value & "#"
+        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & dateFrom.Value & "#"
         cmd1.Parameters.Clear()
         cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
         v11DataAdapter.Fill(v11DataSet)
@@ -188,15 +186,13 @@ Partial Public Class frmReport
     End Function
 
     ''' <summary>
-    ''' Purchases are opening-stock entries dated after dateFrom, with no upper limit, plus
+    ''' Purchases are opening-stock entries dated after dateFrom up to dateTo, plus
     ''' tbPurchases amounts within dateFrom to dateTo. The total is added onto fpurchases.
     ''' </summary>
     Private Function getPurchases() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        ' Only the lower bound applies here, so opening-stock entries dated after dateTo are still
-        ' counted.
-        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "#"
+        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
         v11DataAdapter.Fill(v11DataSet)
@@ -264,14 +260,14 @@ Partial Public Class frmReport
     End Function
 
     ''' <summary>
-    ''' Closing stock is purchases up to dateFrom, plus opening stock after dateFrom, plus purchases
+    ''' Closing stock is purchases before dateFrom, plus opening stock after dateFrom up to dateTo, plus purchases
     ''' in range, minus net sales in range, all added onto fcloseStock. For example, 500 + 100 + 300
     ''' − 250 = 650.
     ''' </summary>
     Private Function getClosingstock() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate <= #" & dateFrom.Value & "#"
+        cmd.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & dateFrom.Value & "#"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
         v11DataAdapter.Fill(v11DataSet)
@@ -286,7 +282,7 @@ Partial Public Class frmReport
         '-----------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "#"
+        cmd1.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
         cmd1.Parameters.Clear()
         cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
         v11DataAdapter.Fill(v11DataSet)

@@ -166,9 +166,7 @@ Partial Public Class frmReport
         Next
 
         v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords=?, frpt_fromdate=?, frpt_todate=? WHERE f_id= 100"
-        ' recNo is the number of rows selected, not inserted. For example, 10 stock rows with 3 at
-        ' or below their level insert 3 rows but record 10.
-        BindParameters(v11DataAdapter.UpdateCommand, recNo, dateFrom.Value, dateTo.Value)
+        BindParameters(v11DataAdapter.UpdateCommand, ir, dateFrom.Value, dateTo.Value)
         v11Connection.Open()
         v11DataAdapter.UpdateCommand.ExecuteNonQuery()
         v11Connection.Close()

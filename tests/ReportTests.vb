@@ -99,6 +99,16 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TradingProfitAndLossCountsAFirstDayPurchaseOnceAndNoOpeningStockAfterTheRange()
+        Dim f As frmReport = OpenReports("rptTradingProfitLossAccount")
+        Exec("INSERT INTO tbPurchases VALUES (NULL, 'ST1', '2025-03-01 00:00:00', 10, 15, 1, 16, 'admin');" &
+             "INSERT INTO tbOpeningStock VALUES (NULL, 'Note', '" & OutOfRange & "', 100, 'admin', 'Entry')")
+        Run(f, "cmbFinancials", "Trading Profit and Loss Account")
+        Dim r As DataRow = Seen.Rows(0)
+        Assert.Equal({0.0, 15.0, 15.0}, {CDbl(r("f_openingstock")), CDbl(r("f_purchases")), CDbl(r("f_closingstock"))})
+    End Sub
+
+    <Fact>
     Public Sub LogReportKeepsDateAndTimeInTheirOwnColumns()
         Dim f As frmReport = OpenReports("rptLOG")
         Exec("INSERT INTO tbLOG(fuserid, factivity, famtinvolved, ftime, fdate) VALUES ('admin', 'In', 5, '10:15', '" & InRange & "');" &
@@ -119,6 +129,7 @@ Public Class ReportTests
         AddRows(InRange)
         Run(f, combo, item)
         Assert.Equal(rows, Seen.Rows.Count)
+        Assert.Equal(rows, CInt(Office("f_norecords")))
         Assert.Equal({"Paper", "admin"}, {CStr(Seen.Rows(0)("fst")), CStr(Seen.Rows(0)("fuserid"))})
     End Sub
 
