@@ -7,7 +7,6 @@ Partial Public Class frmMotherboard
     Private tbTable, tbTableFieldType As String
     Private printtypeid, scantypeid, tstypeid, bindtypeid, lamtypeid, phototypeid As Integer
     Private printbwID, printcID, scanID, tsID, bindID, lamID, photoID, miscID, expenseID As String
-    Private inMyShop As Boolean
 
     Private Sub frmMotherboard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         v11Connection.ConnectionString = My.Settings._dbcon
@@ -75,15 +74,14 @@ Partial Public Class frmMotherboard
     ''' and "Go to my shop" clicked again switch it back to the ten sales services.
     ''' </summary>
     Private Sub MyShop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMyShop.Click, MyShopToolStripMenuItem.Click, cmdPOS.Click
-        SHOW_MY_SHOP(sender Is MyShopToolStripMenuItem Or (sender Is cmdMyShop And Not inMyShop))
+        SHOW_MY_SHOP(sender Is MyShopToolStripMenuItem Or (sender Is cmdMyShop And Not cmdPOS.Visible))
     End Sub
 
     Private Sub SHOW_MY_SHOP(ByVal shop As Boolean)
-        inMyShop = shop
         For Each c As Control In New Control() {cmdPOS, cmdStockGroup, cmdStock, cmdProducts, cmdStockPriceChange, cmdDiscounts, cmdTaxes}
             c.Visible = shop
         Next
-        For Each c As Control In New Control() {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense, chkM, chkE}
+        For Each c As Control In Enumerable.Concat(Of Control)(SERVICE_BUTTONS(), {chkM, chkE})
             c.Visible = Not shop
         Next
     End Sub

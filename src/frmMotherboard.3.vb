@@ -685,6 +685,11 @@ Partial Public Class frmMotherboard
         clearDiscountTaxNet()
     End Sub
 
+    ''' <summary>The ten service buttons, in accountType order (1 cyber ... 10 expense).</summary>
+    Private Function SERVICE_BUTTONS() As Button()
+        Return New Button() {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense}
+    End Function
+
     ''' <summary>
     ''' The boxes of service k (accountType 1 cyber ... 10 expense) in one order: ID, type list,
     ''' cost per page or item, pages or items, amount, note, date, user. Nothing where the service

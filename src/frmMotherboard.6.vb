@@ -33,8 +33,7 @@ Partial Public Class frmMotherboard
             Exit Sub
         End If
 
-        Dim sw() As Button = {cmdCyber, cmdPrintBW, cmdPrintC, cmdScanning, cmdTypesetting, cmdBinding, cmdLaminating, cmdPhotocopy, cmdMiscellaneous, cmdExpense}
-        sw(k - 1).PerformClick()
+        SERVICE_BUTTONS()(k - 1).PerformClick()
         Dim r As DataRow = tbl.Rows(0)
         Dim f() As Control = SERVICE_FIELDS(k)
         ' ID, note, date and user share their names in every sales table; the amount is column 1.
