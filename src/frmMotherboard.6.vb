@@ -33,6 +33,8 @@ Partial Public Class frmMotherboard
             Exit Sub
         End If
 
+        ' A hidden button ignores PerformClick, so the sales services come back from the shop first.
+        SHOW_MY_SHOP(False)
         SERVICE_BUTTONS()(k - 1).PerformClick()
         Dim r As DataRow = tbl.Rows(0)
         Dim f() As Control = SERVICE_FIELDS(k)

@@ -90,8 +90,10 @@ Public Class SalesTests
         m.cmdQuery.PerformClick()
         Assert.Contains("Search", Captions)
 
+        m.cmdMyShop.PerformClick()
         m.txtSearch.Text = "SC1"
         m.cmdQuery.PerformClick()
+        Assert.True(m.cmdScanning.Visible)
         Assert.True(m.txtScanAmount.Visible)
         Assert.Equal("2", m.txtScanItems.Text)
         m.txtScanItems.Text = "5"
