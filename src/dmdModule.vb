@@ -38,4 +38,18 @@ Module dmdModule
     Public pdtCostPerItem, postTransactionAmount As Double
     Public stock_switch, stockid_switch, postTransaction, closefm As Boolean
 
+    ''' <summary>
+    ''' A date for a #…# literal in the form Jet reads whatever the culture: month first, with the time.
+    ''' </summary>
+    Public Function JET_DATE(ByVal d As Date) As String
+        Return d.ToString("MM\/dd\/yyyy HH\:mm\:ss", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
+    ''' The LIKE pattern of a report's user choice: "%" (every user) when none is chosen, else that user alone.
+    ''' </summary>
+    Public Function USER_PATTERN(ByVal userId As String) As String
+        Return If(userId = "", "%", userId)
+    End Function
+
 End Module

@@ -65,11 +65,11 @@ Partial Public Class frmReport
         ' selects the same column names.
         v11DataSet.Reset()
         ' Both date bounds are inclusive. The # marks are the Access date-literal delimiters.
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbFixedAsset WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbFixedAsset WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        ' The leading "%" with LIKE matches any user ID that ends with the chosen text. An empty
-        ' combo box gives "%", which matches every user.
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        ' The chosen user ID alone is matched. An empty combo box gives "%", which matches every
+        ' user.
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         ' Clearing here keeps this parameter from carrying over to the next command text set on
         ' the same SelectCommand.
@@ -104,9 +104,9 @@ Partial Public Class frmReport
         Dim details_str As String = ""
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCurrentAsset WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCurrentAsset WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         cssetTable = v11DataSet.Tables(0)
@@ -136,9 +136,9 @@ Partial Public Class frmReport
         Dim details_str As String = ""
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCash WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCash WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         cashTable = v11DataSet.Tables(0)
@@ -168,9 +168,9 @@ Partial Public Class frmReport
         Dim details_str As String = ""
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbLoan WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbLoan WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         loanTable = v11DataSet.Tables(0)
@@ -200,9 +200,9 @@ Partial Public Class frmReport
         Dim details_str As String = ""
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbOtherExpense WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbOtherExpense WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         othexpenTable = v11DataSet.Tables(0)
@@ -232,9 +232,9 @@ Partial Public Class frmReport
         Dim details_str As String = ""
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCapital WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbCapital WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         capitalTable = v11DataSet.Tables(0)

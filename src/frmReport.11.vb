@@ -265,17 +265,17 @@ Partial Public Class frmReport
                 'OPEN NEW ONE
                 v11DataSet.Reset()
                 If cmbMiscellaneousType.Text = "All" Then
-                    ' The dates are written into the SQL as #...# literals, using the current
-                    ' culture's default text for DateTime. Jet and ACE read such literals month
-                    ' first, so the dates must render in that order for the range to match.
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+                    ' The dates are written into the SQL as #...# literals. Jet and ACE read such
+                    ' literals month first, so JET_DATE writes them in that order for the range to
+                    ' match.
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
                 Else
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and fmiscitemid = " & misctypeid & " ORDER BY fdate, ftime ASC"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and fmiscitemid = " & misctypeid & " ORDER BY fdate, ftime ASC"
                 End If
                 v11DataAdapter.SelectCommand.Parameters.Clear()
-                ' A leading % with LIKE matches any fuserid ending in the chosen text, so "3" also
-                ' matches 13 and 23, and an empty choice matches every user.
-                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+                ' The chosen fuserid alone is matched, so "3" does not match 13 or 23, and an empty
+                ' choice matches every user.
+                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
                 v11DataAdapter.Fill(v11DataSet)
                 v11DataAdapter.SelectCommand.Parameters.Clear()
                 Dim dtMiscSales As DataTable
@@ -409,12 +409,12 @@ Partial Public Class frmReport
                 'OPEN NEW ONE
                 v11DataSet.Reset()
                 If cmbExpenseType.Text = "All" Then
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate,ftime ASC"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate,ftime ASC"
                 Else
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and fexpensetypeid = " & expensetypeid & " ORDER BY fdate,ftime ASC"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and fexpensetypeid = " & expensetypeid & " ORDER BY fdate,ftime ASC"
                 End If
                 v11DataAdapter.SelectCommand.Parameters.Clear()
-                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
                 v11DataAdapter.Fill(v11DataSet)
                 v11DataAdapter.SelectCommand.Parameters.Clear()
                 Dim dtexpensesales As DataTable
@@ -528,12 +528,12 @@ Partial Public Class frmReport
                 'OPEN NEW ONE
                 v11DataSet.Reset()
                 If cmbMyShopType.Text = "All" Then
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate,ftime ASC"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate,ftime ASC"
                 Else
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and ftypeid = " & myshoptypeid & " ORDER BY fdate,ftime ASC"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and ftypeid = " & myshoptypeid & " ORDER BY fdate,ftime ASC"
                 End If
                 v11DataAdapter.SelectCommand.Parameters.Clear()
-                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
                 v11DataAdapter.Fill(v11DataSet)
                 v11DataAdapter.SelectCommand.Parameters.Clear()
                 Dim dtmyshopsales As DataTable
@@ -631,12 +631,12 @@ Partial Public Class frmReport
                 ' The fst = ? placeholder exists only when a single stock group is chosen, and
                 ' ORDER BY fst keeps rows grouped by stock group and then by date.
                 If cmbStockType.Text = "All" Then
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fst ASC, fdate"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fst ASC, fdate"
                 Else
-                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and fst = ? ORDER BY fst ASC, fdate"
+                    v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and fst = ? ORDER BY fst ASC, fdate"
                 End If
                 v11DataAdapter.SelectCommand.Parameters.Clear()
-                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+                v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
                 ' This second value binds to fst = ?, so it must be added after the user pattern
                 ' and only when that placeholder is present.
                 If cmbStockType.Text <> "All" Then

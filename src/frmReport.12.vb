@@ -84,13 +84,13 @@ Partial Public Class frmReport
         ' all refer to it, and each query overwrites its text and parameters.
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
         ' Both date bounds are inclusive, so rows dated on dateFrom or on dateTo are counted.
-        cmd.CommandText = "SELECT ftax FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT ftax FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         ' OleDb binds ? by position, not by name. A parameter left from the previous query would
         ' be bound to this query's ? unless it is cleared first.
         cmd.Parameters.Clear()
-        ' Under LIKE, "%" followed by the user text matches any fuserid ending in that text, so
-        ' "ab" matches both "ab" and "xab". An empty user box gives "%", which matches every user.
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        ' Under LIKE, the user text with no wildcard matches that fuserid alone, so "ab" does not
+        ' match "xab". An empty user box gives "%", which matches every user.
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -110,9 +110,9 @@ Partial Public Class frmReport
     Private Function getSalesDiscount() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT fdiscount FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT fdiscount FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -134,9 +134,9 @@ Partial Public Class frmReport
     Private Function getSales() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT fnettotal FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT fnettotal FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -155,9 +155,9 @@ Partial Public Class frmReport
     Private Function getOpeningstock() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE <= #" & dateFrom.Value & "#"
+        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE <= #" & JET_DATE(dateFrom.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -170,9 +170,9 @@ Partial Public Class frmReport
         '--------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & dateFrom.Value & "#"
+        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & JET_DATE(dateFrom.Value) & "#"
         cmd1.Parameters.Clear()
-        cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd1.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable1 As DataTable
         v11DataTable1 = v11DataSet.Tables(0)
@@ -192,9 +192,9 @@ Partial Public Class frmReport
     Private Function getPurchases() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -207,9 +207,9 @@ Partial Public Class frmReport
         '---------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & dateFrom.Value & "# and fpDate <= #" & dateTo.Value & "#"
+        cmd1.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & JET_DATE(dateFrom.Value) & "# and fpDate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd1.Parameters.Clear()
-        cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd1.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable1 As DataTable
         v11DataTable1 = v11DataSet.Tables(0)
@@ -229,9 +229,9 @@ Partial Public Class frmReport
     Private Function getCarriageinwards() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT f_AMOUNT FROM tbCarriageInward WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT f_AMOUNT FROM tbCarriageInward WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -244,9 +244,9 @@ Partial Public Class frmReport
         '------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT fpCarriageInward FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & dateFrom.Value & "# and fpDate <= #" & dateTo.Value & "#"
+        cmd1.CommandText = "SELECT fpCarriageInward FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & JET_DATE(dateFrom.Value) & "# and fpDate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd1.Parameters.Clear()
-        cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd1.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable1 As DataTable
         v11DataTable1 = v11DataSet.Tables(0)
@@ -267,9 +267,9 @@ Partial Public Class frmReport
     Private Function getClosingstock() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & dateFrom.Value & "#"
+        cmd.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate < #" & JET_DATE(dateFrom.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -282,9 +282,9 @@ Partial Public Class frmReport
         '-----------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        cmd1.CommandText = "SELECT f_AMOUNT FROM tbOpeningStock WHERE f_USERID LIKE ? and f_DATE > #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         cmd1.Parameters.Clear()
-        cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd1.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable1 As DataTable
         v11DataTable1 = v11DataSet.Tables(0)
@@ -297,9 +297,9 @@ Partial Public Class frmReport
         '-----------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd2 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd2.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & dateFrom.Value & "# and fpDate <= #" & dateTo.Value & "#"
+        cmd2.CommandText = "SELECT fpAmount FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= #" & JET_DATE(dateFrom.Value) & "# and fpDate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd2.Parameters.Clear()
-        cmd2.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd2.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable2 As DataTable
         v11DataTable2 = v11DataSet.Tables(0)
@@ -312,9 +312,9 @@ Partial Public Class frmReport
         '--------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd3 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd3.CommandText = "SELECT fnettotal FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd3.CommandText = "SELECT fnettotal FROM tbMyShop WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd3.Parameters.Clear()
-        cmd3.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd3.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable3 As DataTable
         v11DataTable3 = v11DataSet.Tables(0)
@@ -336,9 +336,9 @@ Partial Public Class frmReport
     Private Function getServicesDiscount() As Double
         v11DataSet.Reset()
         Dim cmd As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd.CommandText = "SELECT fdiscount FROM tbCYBER WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd.CommandText = "SELECT fdiscount FROM tbCYBER WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable As DataTable
         v11DataTable = v11DataSet.Tables(0)
@@ -351,9 +351,9 @@ Partial Public Class frmReport
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd1 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd1.CommandText = "SELECT fdiscount FROM tbPRINTBW WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd1.CommandText = "SELECT fdiscount FROM tbPRINTBW WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd1.Parameters.Clear()
-        cmd1.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd1.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable1 As DataTable
         v11DataTable1 = v11DataSet.Tables(0)
@@ -366,9 +366,9 @@ Partial Public Class frmReport
         '------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd2 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd2.CommandText = "SELECT fdiscount FROM tbPRINTC WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd2.CommandText = "SELECT fdiscount FROM tbPRINTC WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd2.Parameters.Clear()
-        cmd2.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd2.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable2 As DataTable
         v11DataTable2 = v11DataSet.Tables(0)
@@ -381,9 +381,9 @@ Partial Public Class frmReport
         '---------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd3 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd3.CommandText = "SELECT fdiscount FROM tbSCAN WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd3.CommandText = "SELECT fdiscount FROM tbSCAN WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd3.Parameters.Clear()
-        cmd3.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd3.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable3 As DataTable
         v11DataTable3 = v11DataSet.Tables(0)
@@ -396,9 +396,9 @@ Partial Public Class frmReport
         '-------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd4 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd4.CommandText = "SELECT fdiscount FROM tbTYPESETTING WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd4.CommandText = "SELECT fdiscount FROM tbTYPESETTING WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd4.Parameters.Clear()
-        cmd4.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd4.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable4 As DataTable
         v11DataTable4 = v11DataSet.Tables(0)
@@ -411,9 +411,9 @@ Partial Public Class frmReport
         '-------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd5 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd5.CommandText = "SELECT fdiscount FROM tbBINDING WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd5.CommandText = "SELECT fdiscount FROM tbBINDING WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd5.Parameters.Clear()
-        cmd5.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd5.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable5 As DataTable
         v11DataTable5 = v11DataSet.Tables(0)
@@ -426,9 +426,9 @@ Partial Public Class frmReport
         '-------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd6 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd6.CommandText = "SELECT fdiscount FROM tbLAMINATE WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd6.CommandText = "SELECT fdiscount FROM tbLAMINATE WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd6.Parameters.Clear()
-        cmd6.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd6.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable6 As DataTable
         v11DataTable6 = v11DataSet.Tables(0)
@@ -441,9 +441,9 @@ Partial Public Class frmReport
         '-------------------------------------------------------------------------------------------------
         v11DataSet.Reset()
         Dim cmd7 As OleDbCommand = v11DataAdapter.SelectCommand()
-        cmd7.CommandText = "SELECT fdiscount FROM tbPHOTOCOPY WHERE fuserid LIKE ? and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        cmd7.CommandText = "SELECT fdiscount FROM tbPHOTOCOPY WHERE fuserid LIKE ? and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         cmd7.Parameters.Clear()
-        cmd7.Parameters.AddWithValue("?", "%" & cmbUserID.Text)
+        cmd7.Parameters.AddWithValue("?", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         Dim v11DataTable7 As DataTable
         v11DataTable7 = v11DataSet.Tables(0)

@@ -6,10 +6,9 @@ Partial Public Class frmReport
     Private Sub AddFilterParameters()
         v11DataAdapter.SelectCommand.Parameters.Clear()
         ' OLE DB binds "?" markers by position, not by name, so these three Adds must stay in the
-        ' order the WHERE clauses use: user, then from-date, then to-date. The leading "%" makes
-        ' the match a suffix match: choosing "7" gives "%7", which also matches ids "17" and
-        ' "107".
-        v11DataAdapter.SelectCommand.Parameters.Add("?", OleDbType.VarWChar).Value = "%" & cmbUserID.Text
+        ' order the WHERE clauses use: user, then from-date, then to-date. Choosing "7" matches id
+        ' "7" alone, not "17" or "107"; no choice gives "%", every user.
+        v11DataAdapter.SelectCommand.Parameters.Add("?", OleDbType.VarWChar).Value = USER_PATTERN(cmbUserID.Text)
         ' Both date bounds are inclusive and carry the picker's time of day as well as its date,
         ' so a row's fdate is compared as a full timestamp.
         v11DataAdapter.SelectCommand.Parameters.Add("?", OleDbType.Date).Value = dateFrom.Value

@@ -10,11 +10,11 @@ Partial Public Class frmReport
         Dim i As Short
         ' Reset drops earlier tables so that Tables(0) below holds only this query's rows.
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbCapital WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbCapital WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        ' The leading % lets LIKE match any user ID ending in the combo text, so empty text
-        ' matches every user.
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", "%" & cmbUserID.Text)
+        ' LIKE matches the user ID in the combo text alone; empty text gives "%", which matches
+        ' every user.
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbCapital As DataTable = v11DataSet.Tables(0)
@@ -37,9 +37,9 @@ Partial Public Class frmReport
     Private Function getCash() As Double
         Dim i As Short
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbCash WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbCash WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbCash As DataTable = v11DataSet.Tables(0)
@@ -54,9 +54,9 @@ Partial Public Class frmReport
     Private Function getLoans() As Double
         Dim i As Short
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbLoan WHERE f_USERID LIKE ? and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_AMOUNT FROM tbLoan WHERE f_USERID LIKE ? and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@userid", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbLoans As DataTable = v11DataSet.Tables(0)

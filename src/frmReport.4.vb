@@ -10,17 +10,17 @@ Partial Public Class frmReport
         ' Reset drops the previous query's table, so Tables(0) below holds only this query's rows.
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        ' The only wildcard is in front, so an empty user box gives "%" and matches every user,
-        ' while "Ann" also matches "JoAnn".
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fstuid", "%" & cmbUserID.Text)
+        ' An empty user box gives "%" and matches every user, while "Ann" matches "Ann" alone,
+        ' not "JoAnn".
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fstuid", USER_PATTERN(cmbUserID.Text))
         If cmbNumberOfStockUpTo.Text = "" Then
             ' fnoofst values outside the Int16 range make the copy loop below throw, and so does a
             ' null; a null text column becomes an empty string.
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStockType WHERE fstuid LIKE ?" & _
-            " and fstdate >= #" & dateFrom.Value & "# and fstdate <= #" & dateTo.Value & "# ORDER BY fstdate ASC"
+            " and fstdate >= #" & JET_DATE(dateFrom.Value) & "# and fstdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fstdate ASC"
         Else
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStockType WHERE fstuid LIKE ?" & _
-            " and fstdate >= #" & dateFrom.Value & "# and fstdate <= #" & dateTo.Value & "# and fnoofst <= " & Val(cmbNumberOfStockUpTo.Text) & " ORDER BY fstdate ASC"
+            " and fstdate >= #" & JET_DATE(dateFrom.Value) & "# and fstdate <= #" & JET_DATE(dateTo.Value) & "# and fnoofst <= " & Val(cmbNumberOfStockUpTo.Text) & " ORDER BY fstdate ASC"
         End If
         v11DataAdapter.Fill(v11DataSet)
         ' The shared select command is reused by the list loaders, whose queries have no
@@ -68,13 +68,13 @@ Partial Public Class frmReport
     Private Sub FETCH_STOCK()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", USER_PATTERN(cmbUserID.Text))
         If cmbNumberOfStockUpTo.Text = "" Then
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ?" & _
-            " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate ASC"
+            " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate ASC"
         Else
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ?" & _
-            " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and fstockremaining <= " & Val(cmbNumberOfStockUpTo.Text) & " ORDER BY fdate ASC"
+            " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and fstockremaining <= " & Val(cmbNumberOfStockUpTo.Text) & " ORDER BY fdate ASC"
         End If
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
@@ -237,9 +237,9 @@ Partial Public Class frmReport
     Private Sub FETCH_CYBER_SALES()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbCYBER WHERE fuserid LIKE ?" & _
-        " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate ASC"
+        " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate ASC"
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable
@@ -292,9 +292,9 @@ Partial Public Class frmReport
     Private Sub FETCH_BW_PRINTING_SALES()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", "%" & cmbUserID.Text)
+        v11DataAdapter.SelectCommand.Parameters.AddWithValue("@fuserid", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbPRINTBW WHERE fuserid LIKE ?" & _
-        " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+        " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable

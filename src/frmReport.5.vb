@@ -9,11 +9,10 @@ Partial Public Class frmReport
         ' Reset drops the previous query's tables, so Tables(0) below holds only this query's
         ' result.
         v11DataSet.Reset()
-        ' The leading % with no trailing wildcard matches user IDs that end in the typed text, so
-        ' an empty box selects every user. The picker values are turned into text in the current
-        ' culture's format, with the time included unless it is midnight, and that time is part of
-        ' the range bounds.
-        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbPRINTC WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+        ' The typed user ID alone is matched, and an empty box selects every user. The picker
+        ' values are written month first with their time (JET_DATE), and that time is part of the
+        ' range bounds.
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbPRINTC WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
         Dim v11tbl As DataTable = v11DataSet.Tables(0)
         Dim nor As Integer
@@ -77,7 +76,7 @@ Partial Public Class frmReport
     ''' </summary>
     Private Sub FETCH_SCANNING_SALES()
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbSCAN WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbSCAN WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
         Dim v11tbl As DataTable = v11DataSet.Tables(0)
         Dim nor As Integer
@@ -133,7 +132,7 @@ Partial Public Class frmReport
     ''' </summary>
     Private Sub FETCH_TS_SALES()
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbTYPESETTING WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate,ftime ASC"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbTYPESETTING WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate,ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
         Dim v11tbl As DataTable = v11DataSet.Tables(0)
         Dim nor As Integer
@@ -193,11 +192,11 @@ Partial Public Class frmReport
         ' The report name must match exactly. Any other text falls through to the query with no
         ' finvoice filter.
         If cmbSelectReport.Text = "My Shop with Receipts" Then
-            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and finvoice = 'No' ORDER BY fdate, ftime ASC"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and finvoice = 'No' ORDER BY fdate, ftime ASC"
         ElseIf cmbSelectReport.Text = "My Shop with Invoices" Then
-            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# and finvoice = 'Yes' ORDER BY fdate, ftime ASC"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# and finvoice = 'Yes' ORDER BY fdate, ftime ASC"
         Else
-            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '%" & cmbUserID.Text.Replace("'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbMyShop WHERE fuserid LIKE '" & USER_PATTERN(cmbUserID.Text).Replace("'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         End If
         v11DataAdapter.Fill(v11DataSet)
         Dim v11tbl As DataTable = v11DataSet.Tables(0)

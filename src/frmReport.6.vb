@@ -10,12 +10,12 @@ Partial Public Class frmReport
         ' Reset drops the tables left by an earlier fetch, so Tables(0) below is this query's
         ' result.
         v11DataSet.Reset()
-        ' The leading % makes LIKE match any fuserid that ends in the chosen text, so an empty box
-        ' matches every clerk. Quotes are doubled so a name with an apostrophe stays inside the
+        ' LIKE matches the chosen fuserid alone, and an empty box gives "%", which matches every
+        ' clerk. Quotes are doubled so a name with an apostrophe stays inside the
         ' literal. Both dates are inclusive. Sorting by date and time sets the order the running
         ' total builds in.
         v11DataAdapter.SelectCommand.CommandText = _
-       "SELECT * FROM tbBINDING WHERE fuserid LIKE '%" & Replace(cmbUserID.Text, "'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate,ftime ASC"
+       "SELECT * FROM tbBINDING WHERE fuserid LIKE '" & Replace(USER_PATTERN(cmbUserID.Text), "'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate,ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
 
         Dim v11DataTable As DataTable = v11DataSet.Tables(0)
@@ -101,7 +101,7 @@ Partial Public Class frmReport
     Private Sub FETCH_LAM_SALES()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.CommandText = _
-       "SELECT * FROM tbLAMINATE WHERE fuserid LIKE '%" & Replace(cmbUserID.Text, "'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+       "SELECT * FROM tbLAMINATE WHERE fuserid LIKE '" & Replace(USER_PATTERN(cmbUserID.Text), "'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
 
         Dim v11DataTable As DataTable = v11DataSet.Tables(0)
@@ -176,7 +176,7 @@ Partial Public Class frmReport
     Private Sub FETCH_PC_SALES()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.CommandText = _
-       "SELECT * FROM tbPHOTOCOPY WHERE fuserid LIKE '%" & Replace(cmbUserID.Text, "'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+       "SELECT * FROM tbPHOTOCOPY WHERE fuserid LIKE '" & Replace(USER_PATTERN(cmbUserID.Text), "'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
 
         Dim v11DataTable As DataTable = v11DataSet.Tables(0)
@@ -250,7 +250,7 @@ Partial Public Class frmReport
     Private Sub FETCH_MISC_SALES()
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.CommandText = _
-       "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE '%" & Replace(cmbUserID.Text, "'", "''") & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "# ORDER BY fdate, ftime ASC"
+       "SELECT * FROM tbMISCELLANEOUS WHERE fuserid LIKE '" & Replace(USER_PATTERN(cmbUserID.Text), "'", "''") & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "# ORDER BY fdate, ftime ASC"
         v11DataAdapter.Fill(v11DataSet)
 
         Dim v11DataTable As DataTable = v11DataSet.Tables(0)

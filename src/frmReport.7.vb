@@ -21,12 +21,12 @@ Partial Public Class frmReport
         ' rows instead of rows added to a previous fill.
         v11DataSet.Reset()                                                           'Reset content of the defined object v11DataSet
         v11Command = v11DataAdapter.SelectCommand                                     'Pick sql command found in v11DataAdapter
-        ' The pattern has a leading % only, so it matches user IDs ending in the combo text; empty
-        ' text matches every user. Ordering by date and time sets the order of the running total.
-        v11Command.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE '%" _
-                                    & Replace(cmbUserID.Text, "'", "''") _
-                                    & "' and fdate >= #" & dateFrom.Value _
-                                    & "# and fdate <= #" & dateTo.Value _
+        ' The pattern is the chosen user alone; empty text gives "%", which matches every user.
+        ' Ordering by date and time sets the order of the running total.
+        v11Command.CommandText = "SELECT * FROM tbEXPENSE WHERE fuserid LIKE '" _
+                                    & Replace(USER_PATTERN(cmbUserID.Text), "'", "''") _
+                                    & "' and fdate >= #" & JET_DATE(dateFrom.Value) _
+                                    & "# and fdate <= #" & JET_DATE(dateTo.Value) _
                                     & "# ORDER BY fdate, ftime ASC"
 
         ' Fill opens and closes the connection itself when it is closed.

@@ -397,9 +397,9 @@ Partial Public Class frmReport
         ' of the ? marks: user first, then from-date, then to-date.
         With v11DataAdapter.SelectCommand.Parameters
             .Clear()
-            ' The leading % lets LIKE match any user id that ends with the typed text. An
-            ' empty box matches every user.
-            .Add("?", OleDbType.VarWChar).Value = "%" & cmbUserID.Text
+            ' LIKE matches the typed user id alone. An empty box gives "%", which matches
+            ' every user.
+            .Add("?", OleDbType.VarWChar).Value = USER_PATTERN(cmbUserID.Text)
             ' The range includes both ends, since the queries use >= and <=.
             .Add("?", OleDbType.Date).Value = dateFrom.Value
             .Add("?", OleDbType.Date).Value = dateTo.Value

@@ -40,10 +40,10 @@ Partial Public Class frmReport
             v11DataSet.Reset()
             'SEARCH
             v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbLOG WHERE fuserid LIKE ? and fdate >= ? and fdate <= ? ORDER BY flogid ASC"
-            ' The leading % matches any user ID ending in the combo text, so an empty selection
-            ' matches every user. Both date bounds are inclusive and carry the picker's time of
+            ' The user ID in the combo text alone is matched, and an empty selection matches
+            ' every user. Both date bounds are inclusive and carry the picker's time of
             ' day.
-            BindParameters(v11DataAdapter.SelectCommand, "%" & cmbUserID.Text, dateFrom.Value, dateTo.Value)
+            BindParameters(v11DataAdapter.SelectCommand, USER_PATTERN(cmbUserID.Text), dateFrom.Value, dateTo.Value)
 
             v11DataAdapter.Fill(v11DataSet)
             Dim tbl As DataTable = v11DataSet.Tables(0)
@@ -85,6 +85,7 @@ Partial Public Class frmReport
             v11DataAdapter.UpdateCommand.ExecuteNonQuery()
             v11Connection.Close()
         Catch ex As Exception
+            If v11Connection.State = ConnectionState.Open Then v11Connection.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -96,7 +97,7 @@ Partial Public Class frmReport
         v11DataSet.Reset()
         'SEARCH
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbStock WHERE fuserid LIKE ? and fdate >= ? and fdate <= ? ORDER BY freorderlevel ASC"
-        BindParameters(v11DataAdapter.SelectCommand, "%" & cmbUserID.Text, dateFrom.Value, dateTo.Value)
+        BindParameters(v11DataAdapter.SelectCommand, USER_PATTERN(cmbUserID.Text), dateFrom.Value, dateTo.Value)
         v11DataAdapter.Fill(v11DataSet)
         Dim tbl As DataTable = v11DataSet.Tables(0)
         Dim recNo As Integer = tbl.Rows.Count()
@@ -177,7 +178,7 @@ Partial Public Class frmReport
         v11DataSet.Reset()
         'SEARCH
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbPurchases WHERE fuserid LIKE ? and fpDate >= ? and fpDate <= ? ORDER BY fpDate ASC"
-        BindParameters(v11DataAdapter.SelectCommand, "%" & cmbUserID.Text, dateFrom.Value, dateTo.Value)
+        BindParameters(v11DataAdapter.SelectCommand, USER_PATTERN(cmbUserID.Text), dateFrom.Value, dateTo.Value)
         v11DataAdapter.Fill(v11DataSet)
         Dim tbl As DataTable = v11DataSet.Tables(0)
         Dim recNo As Integer = tbl.Rows.Count()
@@ -229,7 +230,7 @@ Partial Public Class frmReport
         v11DataSet.Reset()
         'SEARCH
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM " & my_table & " WHERE f_USERID LIKE ? and F_DATE >= ? and F_DATE <= ? ORDER BY F_DATE ASC"
-        BindParameters(v11DataAdapter.SelectCommand, "%" & cmbUserID.Text, dateFrom.Value, dateTo.Value)
+        BindParameters(v11DataAdapter.SelectCommand, USER_PATTERN(cmbUserID.Text), dateFrom.Value, dateTo.Value)
         v11DataAdapter.Fill(v11DataSet)
         Dim tbl As DataTable = v11DataSet.Tables(0)
         Dim recNo As Integer = tbl.Rows.Count()

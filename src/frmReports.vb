@@ -21,7 +21,7 @@ Partial Public Class frmReport
         Dim GrandTotalTax As Double = 0
         ' Single quotes are doubled so the user text can sit inside the quoted SQL literals below.
         ' A lone apostrophe would otherwise end the literal early and break every query.
-        Dim userIdFilter As String = cmbUserID.Text.Replace("'", "''")
+        Dim userIdFilter As String = USER_PATTERN(cmbUserID.Text).Replace("'", "''")
         '----------------------------------------------------------------
         'SALES
         Dim idrNtCyb As Double = 0
@@ -98,10 +98,10 @@ Partial Public Class frmReport
         '  OUR SALES
         '------------------------------------------------------------------------------------------ 
         v11DataSet.Reset()
-        ' A row matches when fuserid ends with the selected user text (LIKE '%x'). Both date
-        ' bounds are inclusive. The # delimiters mark Access date literals, and each date goes in
-        ' as the DateTime's default text form.
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMyShop WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        ' A row matches when fuserid is the selected user, or any user when none is selected
+        ' (LIKE '%'). Both date bounds are inclusive. The # delimiters mark Access date literals,
+        ' and each date goes in month first (JET_DATE).
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMyShop WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         ' Tables(0) holds only this query's result because v11DataSet was Reset just before.
         ' Without the Reset, Fill would merge these rows and columns into the table left by the
         ' previous query. Every query below depends on the same Reset-then-Fill order.
@@ -166,7 +166,7 @@ Partial Public Class frmReport
             ' id. The printed section total comes from its own query, not from summing these
             ' per-type figures. The two agree only if the table does not change between the
             ' queries.
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMyShop WHERE fuserid LIKE '%" & userIdFilter & "' and ftypeid= " & shop(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMyShop WHERE fuserid LIKE '" & userIdFilter & "' and ftypeid= " & shop(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
 
@@ -210,7 +210,7 @@ Partial Public Class frmReport
         '  CYBER SHOP
         '------------------------------------------------------------------------------------------ 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbCYBER WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbCYBER WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs2 = v11DataSet.Tables(0)
         Dim rowat As Int32 = rs2.Rows.Count
@@ -235,7 +235,7 @@ Partial Public Class frmReport
         ' Other expenses are listed one row at a time with name, amount and description rather
         ' than grouped by type. They are not added to any services, discount or tax total. The
         ' heading and total appear only when at least one row matches.
-        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbOtherExpense WHERE f_USERID LIKE '%" & userIdFilter & "' and f_DATE >= #" & dateFrom.Value & "# and f_DATE <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT f_NAME,f_AMOUNT,f_DESC FROM tbOtherExpense WHERE f_USERID LIKE '" & userIdFilter & "' and f_DATE >= #" & JET_DATE(dateFrom.Value) & "# and f_DATE <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs9 = v11DataSet.Tables(0)
         Dim rowat10 As Int32 = rs9.Rows.Count
@@ -258,7 +258,7 @@ Partial Public Class frmReport
         '                                   BLACK AND WHITE
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTBW WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTBW WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs7 = v11DataSet.Tables(0)
         Dim rowat_P As Int32 = rs7.Rows.Count
@@ -308,7 +308,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat2 - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTBW WHERE fuserid LIKE '%" & userIdFilter & "' and fprinttypeid= " & ty(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTBW WHERE fuserid LIKE '" & userIdFilter & "' and fprinttypeid= " & ty(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs3 = v11DataSet.Tables(0)
             Dim rowat1 As Int32 = rs3.Rows.Count
@@ -341,7 +341,7 @@ Partial Public Class frmReport
         '                                      COLOR
         '--------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat15 As Int32 = rs3.Rows.Count
@@ -389,7 +389,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat4 - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '%" & userIdFilter & "' and fprinttypeid= " & [type](i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '" & userIdFilter & "' and fprinttypeid= " & [type](i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat6 As Int32 = rs9.Rows.Count
@@ -424,7 +424,7 @@ Partial Public Class frmReport
         '                                      SCANNING
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbSCAN WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbSCAN WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat_S As Int32 = rs3.Rows.Count
@@ -460,7 +460,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat_tbScan - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbSCAN WHERE fuserid LIKE '%" & userIdFilter & "' and fscantypeid= " & stype(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbSCAN WHERE fuserid LIKE '" & userIdFilter & "' and fscantypeid= " & stype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat_scan As Int32 = rs9.Rows.Count
@@ -492,7 +492,7 @@ Partial Public Class frmReport
         '                                      TYPESETTING
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbTYPESETTING WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbTYPESETTING WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat_T As Int32 = rs3.Rows.Count
@@ -528,7 +528,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat_tbTypesetting - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbTYPESETTING WHERE fuserid LIKE '%" & userIdFilter & "' and ftypesettingtypeid= " & ttype(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbTYPESETTING WHERE fuserid LIKE '" & userIdFilter & "' and ftypesettingtypeid= " & ttype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat_type As Int32 = rs9.Rows.Count
@@ -560,7 +560,7 @@ Partial Public Class frmReport
         '                                      BINDING
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbBINDING WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbBINDING WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat_B As Int32 = rs3.Rows.Count
@@ -596,7 +596,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat_tbBinding - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbBINDING WHERE fuserid LIKE '%" & userIdFilter & "' and fbindingtypeid= " & btype(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbBINDING WHERE fuserid LIKE '" & userIdFilter & "' and fbindingtypeid= " & btype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat_bind As Int32 = rs9.Rows.Count
@@ -628,7 +628,7 @@ Partial Public Class frmReport
         '                                      LAMINATING
         '-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbLAMINATE WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbLAMINATE WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat_L As Int32 = rs3.Rows.Count
@@ -664,7 +664,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat_tbLaminate - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbLAMINATE WHERE fuserid LIKE '%" & userIdFilter & "' and flaminatetypeid= " & ltype(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbLAMINATE WHERE fuserid LIKE '" & userIdFilter & "' and flaminatetypeid= " & ltype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat_lam As Int32 = rs9.Rows.Count
@@ -696,7 +696,7 @@ Partial Public Class frmReport
         ''                                      PHOTOCOPY
         ''-------------------------------------------------------------------------------
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs3 = v11DataSet.Tables(0)
         Dim rowat_PC As Int32 = rs3.Rows.Count
@@ -735,7 +735,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat_tbPhotocopy - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '%" & userIdFilter & "' and fphotocopytypeid= " & [ctype](i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '" & userIdFilter & "' and fphotocopytypeid= " & [ctype](i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat6 As Int32 = rs9.Rows.Count
@@ -778,7 +778,7 @@ Partial Public Class frmReport
 
         ''get miscellaneous
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMISCELLANEOUS WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMISCELLANEOUS WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs14 = v11DataSet.Tables(0)
         Dim rowate As Int32 = rs14.Rows.Count
@@ -792,7 +792,7 @@ Partial Public Class frmReport
         Next
 
         v11DataSet.Reset()
-        v11DataAdapter.SelectCommand.CommandText = "SELECT fexpense FROM tbEXPENSE WHERE fuserid LIKE '%" & userIdFilter & "' and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+        v11DataAdapter.SelectCommand.CommandText = "SELECT fexpense FROM tbEXPENSE WHERE fuserid LIKE '" & userIdFilter & "' and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
         v11DataAdapter.Fill(v11DataSet)
         rs5 = v11DataSet.Tables(0)
         Dim rowat14 As Int32 = rs5.Rows.Count
@@ -838,7 +838,7 @@ Partial Public Class frmReport
         Dim tx_Misc As Double
         For i As Int32 = 0 To rowat6_MISC - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMISCELLANEOUS WHERE fuserid LIKE '%" & userIdFilter & "' and fmiscitemid= " & ctype_misc(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax FROM tbMISCELLANEOUS WHERE fuserid LIKE '" & userIdFilter & "' and fmiscitemid= " & ctype_misc(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9_misc2 = v11DataSet.Tables(0)
             rowat2_MISC = rs9_misc2.Rows.Count
@@ -894,7 +894,7 @@ Partial Public Class frmReport
 
         For i As Int32 = 0 To rowat10_ex - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fexpense FROM tbEXPENSE WHERE fuserid LIKE '%" & userIdFilter & "' and fexpensetypeid= " & ctype_ex(i) & " and fdate >= #" & dateFrom.Value & "# and fdate <= #" & dateTo.Value & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fexpense FROM tbEXPENSE WHERE fuserid LIKE '" & userIdFilter & "' and fexpensetypeid= " & ctype_ex(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs5 = v11DataSet.Tables(0)
             Dim rowat_ex As Int32 = rs5.Rows.Count

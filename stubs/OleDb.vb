@@ -2,7 +2,8 @@
 ' program calls, handing the work to SQLite through Mono.Data.Sqlite. The connection string's Data Source
 ' names the SQLite file. The Jet SQL the program writes is translated: #date# literals, DELETE * FROM,
 ' positional ? parameters. Dates are stored as sortable text 'yyyy-MM-dd HH:mm:ss', whether they come as
-' Date values, #…# literals, or text in the current culture's short-date form or the pickers' dd-MMM-yy;
+' Date values, #…# literals (read month first as Jet reads them, in the culture's order only when that
+' is no date), or text in the current culture's short-date form or the pickers' dd-MMM-yy;
 ' text that is a number in the culture's grouped form (FormatNumber's 1,234.50) is stored as the number.
 Imports System.ComponentModel
 Imports System.Globalization
@@ -130,7 +131,7 @@ Namespace Global.System.Data.OleDb
             Dim d As Date
             If t.StartsWith("[") Then Return t
             If t.StartsWith("#") Then
-                If Not TryDate(t.Trim("#"c), d, False) Then Throw New InvalidOperationException("Syntax error in date in query expression '" & t & "'.")
+                If Not (Date.TryParseExact(t.Trim("#"c), {"M/d/yyyy", "M/d/yyyy H:mm:ss"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) OrElse TryDate(t.Trim("#"c), d, False)) Then Throw New InvalidOperationException("Syntax error in date in query expression '" & t & "'.")
                 Return "'" & d.ToString(SORTABLE, CultureInfo.InvariantCulture) & "'"
             End If
             Return "'" & DateText(t.Substring(1, t.Length - 2).Replace("''", "'")).Replace("'", "''") & "'"

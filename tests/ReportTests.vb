@@ -2,12 +2,14 @@ Imports System.Globalization
 
 ''' <summary>
 ''' Reports: the report window, opened from the main window, prepares each report's table from the
-''' rows of 1-15 March 2025 (10 March reads differently month-first) and hands the report to the viewer.
+''' rows of 1-15 March 2025 (read month first, 01/03 would start the range on 3 January) and hands the report to
+''' the viewer.
 ''' A run empties the report tables again once the viewer has drawn, so the viewer notes them as it draws.
 ''' </summary>
 Public Class ReportTests
     Private Const InRange As String = "2025-03-10 00:00:00"
     Private Const OutOfRange As String = "2025-03-20 00:00:00"
+    Private Const BeforeRange As String = "2025-02-10 00:00:00"
     Private Seen As DataTable
 
     Private Function OpenReports(Optional ByVal rpt As String = "rptLOG") As frmReport
@@ -34,8 +36,8 @@ Public Class ReportTests
         Exec(Sale("tbPRINTBW", "PB1", 600, InRange) & Sale("tbPRINTBW", "PB2", 650.5, "2025-03-15 00:00:00") & Sale("tbPRINTBW", "PB3", 4, OutOfRange))
     End Sub
 
-    ''' <summary>One row dated day in every table a report reads; every service's net is 150.</summary>
-    Private Shared Sub AddRows(ByVal day As String)
+    ''' <summary>One row dated day, by user, in every table a report reads; every service's net is 150.</summary>
+    Private Shared Sub AddRows(ByVal day As String, Optional ByVal user As String = "admin")
         Dim sql As String = ""
         For Each t As String In {"tbPRINTBW", "tbPRINTC", "tbSCAN", "tbTYPESETTING", "tbBINDING", "tbLAMINATE", "tbPHOTOCOPY"}
             sql &= Sale(t, "S1", 150, day)
@@ -51,7 +53,7 @@ Public Class ReportTests
             "INSERT INTO tbStock VALUES ('ST1', 10, 8, 2, 1.5, 5, '{0}', 'Paper', 'admin');" &
             "INSERT INTO tbStock VALUES ('ST2', 10, 1, 9, 1.5, 5, '{0}', 'Pens', 'admin');" &
             "INSERT INTO tbStockType VALUES ('Card', '', 0, '{0}', 'admin', 'No');" &
-            "INSERT INTO tbPurchases VALUES (NULL, 'ST1', '{0}', 10, 15, 1, 16, 'admin');", day))
+            "INSERT INTO tbPurchases VALUES (NULL, 'ST1', '{0}', 10, 15, 1, 16, 'admin');", day).Replace("'admin'", "'" & user & "'"))
     End Sub
 
     Private Shared Function Office(ByVal column As String) As Object
@@ -66,7 +68,7 @@ Public Class ReportTests
     Public Sub BlackAndWhiteReportListsTheUsersSalesInRange()
         Dim f As frmReport = OpenReports("rptPrintBW")
         AddBlackAndWhite()
-        Exec(Sale("tbPRINTBW", "PB4", 7, InRange).Replace("'admin'", "'clerk'"))
+        Exec(Sale("tbPRINTBW", "PB4", 7, InRange).Replace("'admin'", "'clerk'") & Sale("tbPRINTBW", "PB5", 8, InRange).Replace("'admin'", "'subadmin'") & Sale("tbPRINTBW", "PB6", 9, BeforeRange))
         f.chkLimiteByUser.Checked = True
         f.cmbUserID.Text = "admin"
         Run(f, "cmbSelectReport", "Black and White Printing")
@@ -92,6 +94,8 @@ Public Class ReportTests
         Dim f As frmReport = OpenReports("rptTradingProfitLossAccount")
         AddRows(InRange)
         AddRows(OutOfRange)
+        AddRows(InRange, "subadmin")
+        f.cmbUserID.Text = "admin"
         Run(f, "cmbFinancials", "Trading Profit and Loss Account")
         Assert.Empty(Captions)
         Assert.Equal(8 * 150, CDbl(Seen.Rows(0)("f_services")))
@@ -175,9 +179,12 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub EveryReportWithNoSalesInRangeFillsNothingAndSaysNothing()
+    Public Sub EveryReportWithNoSalesOfTheUserInRangeFillsNothingAndSaysNothing()
         Dim f As frmReport = OpenReports()
         AddRows(OutOfRange)
+        AddRows(BeforeRange)
+        AddRows(InRange, "subadmin")
+        f.cmbUserID.Text = "admin"
         f.dateFrom.Value = #3/1/2025#
         f.dateTo.Value = #3/15/2025 11:59:59 PM#
         For Each combo As ComboBox In {f.cmbSelectReport, f.cmbFinancials, f.cmbMiscellaneousType, f.cmbExpenseType, f.cmbMyShopType, f.cmbStockType}
