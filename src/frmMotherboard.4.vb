@@ -42,7 +42,7 @@ Partial Public Class frmMotherboard
                     MsgBox("Cyber sales updated successfully.", MsgBoxStyle.Information, "Cyber sales")
                     If floggingstatus = "Yes" Then
                         Dim logq As String = dateCyber.Text & " cyber sales (manual) updated, ID: " & txtCyberID.Text
-                        Dim amtinvolved As Double = txtCyberAmount.Text
+                        Dim amtinvolved As Double = Val(txtCyberAmount.Text)
                         v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime,  fdate)VALUES('" & fappuserid & "' , '" & logq & "' , '" & amtinvolved & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
                         v11Connection.Open()
                         v11DataAdapter.InsertCommand.ExecuteNonQuery()
@@ -57,7 +57,7 @@ Partial Public Class frmMotherboard
                     MsgBox("Cyber sales added successfully.", MsgBoxStyle.Information, "Cyber sales")
                     If floggingstatus = "Yes" Then
                         Dim logq As String = dateCyber.Text & " cyber sales (manual) added, ID: " & txtCyberID.Text
-                        Dim amtinvolved As Double = txtCyberAmount.Text
+                        Dim amtinvolved As Double = Val(txtCyberAmount.Text)
                         v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime,  fdate)VALUES('" & fappuserid & "' , '" & logq & "' , '" & amtinvolved & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
                         v11Connection.Open()
                         v11DataAdapter.InsertCommand.ExecuteNonQuery()

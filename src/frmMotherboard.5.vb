@@ -2,30 +2,31 @@ Partial Public Class frmMotherboard
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Writes the ID into txtSearch and returns that same text. The parts are not zero-padded, so 5
-    ''' March 2024 at 09:07:03 with accountType 1 gives "CY532024973".
+    ''' Writes the ID into txtSearch and returns that same text. The parts are zero-padded and read
+    ''' from one moment, so 5 March 2024 at 09:07:03 with accountType 1 gives "CY05032024090703".
     ''' </summary>
     Private Function getID()
+        Dim stamp As String = Format(Now, "ddMMyyyyHHmmss")
         If accountType = 1 Then
-            txtSearch.Text = "CY" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "CY" & stamp
         ElseIf accountType = 2 Then
-            txtSearch.Text = "PB" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "PB" & stamp
         ElseIf accountType = 3 Then
-            txtSearch.Text = "PC" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "PC" & stamp
         ElseIf accountType = 4 Then
-            txtSearch.Text = "SC" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "SC" & stamp
         ElseIf accountType = 5 Then
-            txtSearch.Text = "TS" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "TS" & stamp
         ElseIf accountType = 6 Then
-            txtSearch.Text = "BI" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "BI" & stamp
         ElseIf accountType = 7 Then
-            txtSearch.Text = "LA" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "LA" & stamp
         ElseIf accountType = 8 Then
-            txtSearch.Text = "PH" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "PH" & stamp
         ElseIf accountType = 9 Then
-            txtSearch.Text = "MC" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "MC" & stamp
         ElseIf accountType = 10 Then
-            txtSearch.Text = "DB" & Now.Day & Now.Month & Now.Year & Now.Hour & Now.Minute & Now.Second
+            txtSearch.Text = "DB" & stamp
         End If
 
         ' If accountType is not 1 to 10, txtSearch keeps its current text and that text is
@@ -213,6 +214,7 @@ Partial Public Class frmMotherboard
             curSs = Convert.ToString(tbCURR.Rows(0).Item(4))
 
         Catch ex As Exception
+            If v11Connection.State = ConnectionState.Open Then v11Connection.Close()
         End Try
     End Sub
 End Class

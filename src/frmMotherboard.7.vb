@@ -58,10 +58,9 @@ Partial Public Class frmMotherboard
                 v11DataAdapter.SelectCommand.Parameters.AddWithValue("?", cmbPrintBWType.Text)
                 v11DataAdapter.Fill(v11DataSet)
                 tblT = v11DataSet.Tables(0)
-                ' The id is taken only when exactly one type row matches. With no match or with
-                ' duplicates, printtypeid keeps whatever value it already held, and that value is
-                ' saved below.
-                If tblT.Rows.Count = 1 Then
+                ' The id of the first matching type row is taken. With no match, printtypeid keeps
+                ' whatever value it already held, and that value is saved below.
+                If tblT.Rows.Count > 0 Then
                     printtypeid = Convert.ToInt16(tblT.Rows(0)(0))
                 End If
 

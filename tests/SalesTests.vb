@@ -42,7 +42,9 @@ Public Class SalesTests
         Assert.Equal("60", m.txtPrintBWAmount.Text)
         m.cmdAddNew.PerformClick()
         Dim row As DataRow = Query("SELECT fid, fprintbw, fprinttypeid, fnettotal FROM tbPRINTBW").Rows.Cast(Of DataRow).Single()
-        Assert.StartsWith("PB", CStr(row("fid")))
+        Dim made As Date
+        Assert.True(Date.TryParseExact(CStr(row("fid")), "\P\BddMMyyyyHHmmss", Nothing, Globalization.DateTimeStyles.None, made))
+        Assert.InRange(made, Now.AddMinutes(-1), Now)
         Assert.Equal(60.0, row("fprintbw"))
         Assert.Equal(2L, row("fprinttypeid"))
         Assert.Equal(60.0, row("fnettotal"))
@@ -116,12 +118,16 @@ Public Class SalesTests
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal(55.0, rows.Rows(0)("fnettotal"))
         Assert.Equal(1, Query("SELECT * FROM tbLOG WHERE factivity LIKE '% cyber sales (manual) updated, ID: " & CStr(rows.Rows(0)("fid")) & "'").Rows.Count)
+        m.txtCyberAmount.Text = ""
+        m.cmdAddNew.PerformClick()
+        Assert.DoesNotContain("Error", Captions)
+        Assert.Equal(0.0, Query("SELECT famtinvolved FROM tbLOG ORDER BY flogid DESC").Rows(0)(0))
 
         Exec("UPDATE tbCYBEROPTION SET " & Query("SELECT * FROM tbCYBEROPTION").Columns(0).ColumnName & " = 'On'")
         m.txtCyberAmount.Text = "70"
         m.cmdAddNew.PerformClick()
         Assert.Contains("Cyber Sales", Captions)
-        Assert.Equal(55.0, Query("SELECT fnettotal FROM tbCYBER").Rows(0)(0))
+        Assert.Equal(0.0, Query("SELECT fnettotal FROM tbCYBER").Rows(0)(0))
     End Sub
 
     <Fact>
