@@ -11,9 +11,9 @@ Public Class frmCarriageInward
         ' Setting Text to "0.00" below raises this event again, and this check ends that second
         ' pass.
         If txtCI.Text = "0.00" Then Exit Sub
-        ' Val reads only leading digits, so blank, non-numeric or a lone "0" resets, while "12abc"
-        ' stays.
-        If Val(txtCI.Text) = 0 Then
+        ' Blank or non-numeric text resets; text that starts with a digit or a point ("0", ".5",
+        ' "12abc") stays, so an amount under one can be typed.
+        If Val(txtCI.Text) = 0 And Not txtCI.Text Like "[0-9.]*" Then
             txtCI.Text = ("0.00")
             txtCI.Focus()
             Exit Sub

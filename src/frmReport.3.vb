@@ -224,6 +224,7 @@ Partial Public Class frmReport
             curSs = Convert.ToString(tbCURR.Rows(0).Item(4))
 
         Catch ex As Exception
+            If v11Connection.State = ConnectionState.Open Then v11Connection.Close()
         End Try
     End Sub
 #End Region

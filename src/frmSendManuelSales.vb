@@ -642,7 +642,7 @@ Public Class frmSendManuelSales
 
             curSs = Convert.ToString(_tbCURRENCY.Rows(0)(4))
         Catch ex As Exception
-
+            If v11Connection.State = ConnectionState.Open Then v11Connection.Close()
         End Try
     End Sub
 
@@ -761,7 +761,7 @@ Public Class frmSendManuelSales
             Exit Sub
         End If
 
-        ' Any exception while building the report ends the click with no message and no report
+        ' Any exception while building the report ends the click with its message and no report
         ' window.
         Try
 
@@ -780,7 +780,7 @@ Public Class frmSendManuelSales
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 End Class

@@ -221,7 +221,7 @@ Public Class frmUserGroup
                     v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbGROUPPRIV(fuser_grp,fdesc,f_cyber,f_prtbw,f_prtc,f_scan,f_ts,f_bind,f_lam,f_pc,f_misc,f_exp,ft_cyber,ft_prtbw,ft_prtc,ft_scan,ft_ts,ft_bind,ft_lam,ft_pc,ft_misc,ft_exp,f_appuser,f_curr,f_log,f_offx,f_report,f_auto,f_myshop,f_myshoptype,f_stock,f_discount,f_tax,f_plbs)" & _
                         "VALUES(? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)"
                     v11DataAdapter.InsertCommand.Parameters.Clear()
-                    v11DataAdapter.InsertCommand.Parameters.AddWithValue("?", cmbGroupName.Text)
+                    v11DataAdapter.InsertCommand.Parameters.AddWithValue("?", Trim(cmbGroupName.Text))
                     v11DataAdapter.InsertCommand.Parameters.AddWithValue("?", txtDescription.Text)
                     ' Two named values plus 32 copies of "No" fill all 34 markers (2 + 32 = 34). A
                     ' new group therefore starts with every right set to No, f_appuser included.
@@ -741,6 +741,9 @@ Public Class frmUserGroup
                 f_myshop = cmbMyShop.Text
                 f_myshoptype = cmbMyShopType.Text
                 f_stock = cmbStock.Text
+                f_discount = cmbDiscount.Text
+                f_tax = cmbTax.Text
+                f_plbs = cmbProfitLossBalanceSheet.Text
 
             End If
 

@@ -52,6 +52,12 @@ Public Class optionLOV
         End Select
     End Sub
 
+    Private Sub txtSearch_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles txtSearch.PreviewKeyDown
+        ' Enter is the search box's own key, so KeyDown above gets it before the form's
+        ' AcceptButton (Select) could take it and close the dialog.
+        If e.KeyCode = Keys.Return Then e.IsInputKey = True
+    End Sub
+
     ''' <summary>
     ''' OleDb binds parameters by position, so this single parameter fills the one ? in whichever
     ''' query runs, and its name is ignored. Text "ab" becomes "%ab%" and matches anywhere, while

@@ -43,6 +43,12 @@ Public Class single_lov
         End Select
     End Sub
 
+    Private Sub txtSearch_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles txtSearch.PreviewKeyDown
+        ' Enter is the search box's own key, so KeyDown above gets it before the form's
+        ' AcceptButton (Select) could take it and close the dialog.
+        If e.KeyCode = Keys.Return Then e.IsInputKey = True
+    End Sub
+
     ''' <summary>
     ''' Reruns the search for the current lov_id and rd_selected. DISTINCT lists each value once,
     ''' and the results are sorted by that value.

@@ -31,6 +31,12 @@ Public Class typeLOV
         If e.KeyCode = Keys.Enter Then cmdFind.Focus()
     End Sub
 
+    Private Sub txtSearch_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles txtSearch.PreviewKeyDown
+        ' Enter is the search box's own key, so KeyDown above gets it before the form's
+        ' AcceptButton (Select) could take it and close the dialog.
+        If e.KeyCode = Keys.Return Then e.IsInputKey = True
+    End Sub
+
     Private Sub cmdFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFind.Click
         Try
             ' OleDb binds "?" by position and ignores the "@search" name. Clearing first keeps

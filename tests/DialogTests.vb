@@ -43,11 +43,14 @@ Public Class DialogTests
         lov_id = 2
         pdtName = ""
         Dim notes As New List(Of String)
+        Dim afterEnter As String = Nothing
         OnModal = Sub(f)
                       OnModal = Nothing
                       Dim s As single_lov = f
                       s.txtSearch.Text = ""
                       s.cmdFind.PerformClick()
+                      s.txtSearch.PreProcessControlMessage(Message.Create(s.txtSearch.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero))
+                      afterEnter = pdtName
                       For Each r As DataRow In s.v11DataSet.Tables("tbPRINTBW").Rows
                           notes.Add(r(0))
                       Next
@@ -56,6 +59,7 @@ Public Class DialogTests
                   End Sub
         Call New single_lov().ShowDialog()
         Assert.Equal({"Church bulletin", "Urgent"}, notes)
+        Assert.Equal("", afterEnter)
         Assert.Equal("Urgent", pdtName)
     End Sub
 

@@ -73,6 +73,10 @@ Public Class UserGroupAndSendTests
         Dim shown As frmShowReport = Application.OpenForms.OfType(Of frmShowReport)().Single()
         Assert.Equal(preparedRpt, shown.txtReport.Text)
         Assert.Contains("60", shown.txtReport.Text)
+
+        Exec("DELETE FROM tbCURRENCY")
+        f.btnSend.PerformClick()
+        Assert.Contains("Error", Captions)
     End Sub
 
     <Fact>
