@@ -383,7 +383,7 @@ Partial Public Class frmMotherboard
                 'log
                 If floggingstatus = "Yes" Then
                     Dim activity As String = "New expense sales added, ID: " & txtEID.Text
-                    Dim moneyinv As Double = txtEAmount.Text
+                    Dim moneyinv As Double = Val(txtEAmount.Text)
                     v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime,  fdate)VALUES('" & fappuserid & "' , '" & activity & "' , '" & moneyinv & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
                     v11Connection.Open()
                     v11DataAdapter.InsertCommand.ExecuteNonQuery()
