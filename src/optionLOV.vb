@@ -66,10 +66,13 @@ Public Class optionLOV
     ''' </summary>
     Private Sub cmdFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFind.Click
         Try
+            ' The grid is unbound before the set is cleared and filled again, so binding it anew
+            ' rebuilds its rows; Mono's DataGrid keeps none when bound again to the same table.
+            dgviewer.SetDataBinding(Nothing, "")
             v11DataAdapter.SelectCommand.Parameters.Clear()
             v11DataAdapter.SelectCommand.Parameters.AddWithValue("@search", "%" & txtSearch.Text & "%")
 
-            ' A mode other than these leaves the grid as it was.
+            ' A mode other than these leaves the grid empty.
             If accountTypeSettings = 17 Then
                 ' Fill adds to existing rows, so each branch clears the set first.
                 v11DataSet.Clear()

@@ -55,6 +55,9 @@ Public Class single_lov
     ''' </summary>
     Private Sub cmdFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFind.Click
         Try
+            ' The grid is unbound before the set is cleared and filled again, so binding it anew
+            ' rebuilds its rows; Mono's DataGrid keeps none when bound again to the same table.
+            Me.dgviewer.SetDataBinding(Nothing, "")
             ' Clearing first keeps exactly one parameter for the single "?" placeholder. This
             ' method runs on every key release, so parameters would otherwise pile up.
             v11DataAdapter.SelectCommand.Parameters.Clear()
@@ -64,8 +67,7 @@ Public Class single_lov
             v11DataAdapter.SelectCommand.Parameters.AddWithValue("@search", "%" & txtSearch.Text & "%")
             If rd_selected = 1 Then
                 If lov_id = 1 Then
-                    ' There is no type-name list for lov_id 1, so the grid keeps whatever it last
-                    ' showed.
+                    ' There is no type-name list for lov_id 1, so the grid stays empty.
                     Return
                 ElseIf lov_id = 2 Then
                     ' Fill adds rows to any table already in the data set. Clearing first stops

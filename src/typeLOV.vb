@@ -39,6 +39,9 @@ Public Class typeLOV
 
     Private Sub cmdFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFind.Click
         Try
+            ' The grid is unbound before the set is cleared and filled again, so binding it anew
+            ' rebuilds its rows; Mono's DataGrid keeps none when bound again to the same table.
+            Me.dgviewer.SetDataBinding(Nothing, "")
             ' OleDb binds "?" by position and ignores the "@search" name. Clearing first keeps
             ' exactly one value per search.
             v11DataAdapter.SelectCommand.Parameters.Clear()
@@ -47,7 +50,7 @@ Public Class typeLOV
             v11DataAdapter.SelectCommand.Parameters.AddWithValue("@search", "%" & txtSearch.Text & "%")
 
             ' accountTypeSettings picks the table. Any value outside 2 to 8 runs no query and
-            ' leaves the grid as it was.
+            ' leaves the grid empty.
             If accountTypeSettings = 2 Then
                 ' Fill appends to a table with no primary key, so clearing first stops earlier
                 ' results piling up.

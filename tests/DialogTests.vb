@@ -44,6 +44,7 @@ Public Class DialogTests
         pdtName = ""
         Dim notes As New List(Of String)
         Dim afterEnter As String = Nothing
+        Dim shownRows As Integer
         OnModal = Sub(f)
                       OnModal = Nothing
                       Dim s As single_lov = f
@@ -51,6 +52,8 @@ Public Class DialogTests
                       s.cmdFind.PerformClick()
                       s.txtSearch.PreProcessControlMessage(Message.Create(s.txtSearch.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero))
                       afterEnter = pdtName
+                      s.cmdFind.PerformClick()
+                      shownRows = s.dgviewer.VisibleRowCount
                       For Each r As DataRow In s.v11DataSet.Tables("tbPRINTBW").Rows
                           notes.Add(r(0))
                       Next
@@ -60,6 +63,7 @@ Public Class DialogTests
         Call New single_lov().ShowDialog()
         Assert.Equal({"Church bulletin", "Urgent"}, notes)
         Assert.Equal("", afterEnter)
+        Assert.Equal(2, shownRows)
         Assert.Equal("Urgent", pdtName)
     End Sub
 
