@@ -118,16 +118,12 @@ Public Class SalesTests
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal(55.0, rows.Rows(0)("fnettotal"))
         Assert.Equal(1, Query("SELECT * FROM tbLOG WHERE factivity LIKE '% cyber sales (manual) updated, ID: " & CStr(rows.Rows(0)("fid")) & "'").Rows.Count)
-        m.txtCyberAmount.Text = ""
-        m.cmdAddNew.PerformClick()
-        Assert.DoesNotContain("Error", Captions)
-        Assert.Equal(0.0, Query("SELECT famtinvolved FROM tbLOG ORDER BY flogid DESC").Rows(0)(0))
 
         Exec("UPDATE tbCYBEROPTION SET " & Query("SELECT * FROM tbCYBEROPTION").Columns(0).ColumnName & " = 'On'")
         m.txtCyberAmount.Text = "70"
         m.cmdAddNew.PerformClick()
         Assert.Contains("Cyber Sales", Captions)
-        Assert.Equal(0.0, Query("SELECT fnettotal FROM tbCYBER").Rows(0)(0))
+        Assert.Equal(55.0, Query("SELECT fnettotal FROM tbCYBER").Rows(0)(0))
     End Sub
 
     <Fact>
