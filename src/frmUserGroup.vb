@@ -741,9 +741,6 @@ Public Class frmUserGroup
                 f_myshop = cmbMyShop.Text
                 f_myshoptype = cmbMyShopType.Text
                 f_stock = cmbStock.Text
-                f_discount = cmbDiscount.Text
-                f_tax = cmbTax.Text
-                f_plbs = cmbProfitLossBalanceSheet.Text
 
             End If
 
