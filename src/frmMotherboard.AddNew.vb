@@ -15,8 +15,7 @@ Partial Public Class frmMotherboard
                 Dim workemp2 As DataTable = v11DataSet.Tables(0)
                 'first check if automatic cyber sales is on
                 If workemp2.Rows.Count = 1 Then
-                    Dim cyberoption As String = Convert.ToString(workemp2.Rows(0)(0))
-                    If cyberoption = "On" Then
+                    If Convert.ToString(workemp2.Rows(0)(0)) = "On" Then
                         MsgBox("Automatic Cyber Sales is on. Sales will be inputed automatically.", MsgBoxStyle.Exclamation, "Cyber Sales")
                         Exit Sub
                     End If

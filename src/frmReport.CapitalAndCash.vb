@@ -18,8 +18,7 @@ Partial Public Class frmReport
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbCapital As DataTable = v11DataSet.Tables(0)
-        Dim jk As Integer = tbCapital.Rows.Count
-        For i = 0 To jk - 1
+        For i = 0 To tbCapital.Rows.Count - 1
             ' Adds to what ftotalcapital already holds, because it is not zeroed here; repeat
             ' calls include earlier totals.
             ftotalcapital = ftotalcapital + CDbl(tbCapital.Rows(i)(0))
@@ -43,8 +42,7 @@ Partial Public Class frmReport
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbCash As DataTable = v11DataSet.Tables(0)
-        Dim jk As Integer = tbCash.Rows.Count
-        For i = 0 To jk - 1
+        For i = 0 To tbCash.Rows.Count - 1
             ' fcash is not zeroed here, so this also builds on earlier calls.
             fcash = fcash + CDbl(tbCash.Rows(i)(0))
         Next
@@ -60,8 +58,7 @@ Partial Public Class frmReport
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbLoans As DataTable = v11DataSet.Tables(0)
-        Dim jk As Integer = tbLoans.Rows.Count
-        For i = 0 To jk - 1
+        For i = 0 To tbLoans.Rows.Count - 1
             ' floan is not zeroed here, so this also builds on earlier calls.
             floan = floan + CDbl(tbLoans.Rows(i)(0))
         Next

@@ -153,21 +153,17 @@ Partial Public Class frmReport
                 v11Connection.Close()
                 v11DataAdapter.UpdateCommand.Parameters.Clear()
                 Dim rndlog As System.Random = New System.Random
-                Dim rndan As Integer
                 ' Next(1, 20) returns 1 to 19, so an update is logged about one time in 19. An
                 ' insert is logged every time logging is "Yes".
-                rndan = rndlog.Next(1, 20)
-                If rndan = 5 Then
+                If rndlog.Next(1, 20) = 5 Then
                     If floggingstatus = "Yes" Then
                         Dim fcaption As String
                         fcaption = Today.Date & " cyber sales updated (auto), ID: " & fcheck_id
-                        Dim ftemp1an As Double
-                        ftemp1an = net_amount
                         v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime, " & " fdate)VALUES(? , ? , ? , ? , ?)"
                         v11DataAdapter.InsertCommand.Parameters.Clear()
                         v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fuserid", fappuserid & "")
                         v11DataAdapter.InsertCommand.Parameters.AddWithValue("@factivity", fcaption)
-                        v11DataAdapter.InsertCommand.Parameters.AddWithValue("@famtinvolved", CStr(ftemp1an))
+                        v11DataAdapter.InsertCommand.Parameters.AddWithValue("@famtinvolved", CStr(net_amount))
                         v11DataAdapter.InsertCommand.Parameters.AddWithValue("@ftime", Now.ToShortTimeString)
                         v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fdate", CStr(Now.Date))
                         v11Connection.Open()
@@ -197,13 +193,11 @@ Partial Public Class frmReport
                 If floggingstatus = "Yes" Then
                     Dim factivity As String
                     factivity = Today.Date & " cyber sales added (auto), ID: " & ccp_fid
-                    Dim famtinvolved As Double
-                    famtinvolved = net_amount
                     v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime, " & " fdate)VALUES(? , ? , ? , ? , ?)"
                     v11DataAdapter.InsertCommand.Parameters.Clear()
                     v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fuserid", fappuserid & "")
                     v11DataAdapter.InsertCommand.Parameters.AddWithValue("@factivity", factivity)
-                    v11DataAdapter.InsertCommand.Parameters.AddWithValue("@famtinvolved", CStr(famtinvolved))
+                    v11DataAdapter.InsertCommand.Parameters.AddWithValue("@famtinvolved", CStr(net_amount))
                     v11DataAdapter.InsertCommand.Parameters.AddWithValue("@ftime", Now.ToShortTimeString)
                     v11DataAdapter.InsertCommand.Parameters.AddWithValue("@fdate", CStr(Now.Date))
                     v11Connection.Open()

@@ -1,6 +1,5 @@
 #Region "Imports Statements"
 Imports System.Data.OleDb
-Imports TelteNia.ClsCommon
 Imports CrystalDecisions.CrystalReports.Engine
 Imports TelteNia.dmdModule
 Imports System.Text 'This will work with strings
@@ -281,7 +280,7 @@ Partial Public Class frmReport
             "VALUES(? , ? , ? , ? , ?)"
             ' Time and date are passed as strings, so their format follows the current culture
             ' settings.
-            BindParameters(v11DataAdapter.InsertCommand, fappuserid, iactivity, iamtinvolved, CStr(Now.ToShortTimeString), CStr(Now))
+            BindParameters(v11DataAdapter.InsertCommand, fappuserid, iactivity, iamtinvolved, Now.ToShortTimeString, CStr(Now))
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()

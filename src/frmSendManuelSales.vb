@@ -600,10 +600,9 @@ Public Class frmSendManuelSales
                 If randNum = 5 Then
                     If floggingstatus = "Yes" Then
                         Dim _activity As String = Today.Date & " cyber sales updated (auto), ID: " & _cyberId
-                        Dim _amount As Double = net_amount
 
                         v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime,  fdate)" & _
-                        "VALUES('" & Replace(fappuserid, "'", "''") & "' , '" & Replace(_activity, "'", "''") & "' , '" & _amount & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
+                        "VALUES('" & Replace(fappuserid, "'", "''") & "' , '" & Replace(_activity, "'", "''") & "' , '" & net_amount & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
                         v11Connection.Open()
                         v11DataAdapter.InsertCommand.ExecuteNonQuery()
                         v11Connection.Close()
@@ -621,10 +620,9 @@ Public Class frmSendManuelSales
                 ' Unlike updates, every inserted day row is logged when logging is on.
                 If floggingstatus = "Yes" Then
                     Dim _activity As String = Today.Date & " cyber sales added (auto), ID: " & ccp_fid
-                    Dim _amount As Double = net_amount
 
                     v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbLOG(fuserid, factivity, famtinvolved,ftime,  fdate)" & _
-                    "VALUES('" & Replace(fappuserid, "'", "''") & "' , '" & Replace(_activity, "'", "''") & "' , '" & _amount & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
+                    "VALUES('" & Replace(fappuserid, "'", "''") & "' , '" & Replace(_activity, "'", "''") & "' , '" & net_amount & "' , '" & Now.ToShortTimeString & "' , '" & Now.Date & "')"
                     v11Connection.Open()
                     v11DataAdapter.InsertCommand.ExecuteNonQuery()
                     v11Connection.Close()

@@ -57,10 +57,9 @@ Public Class frmUserGroup
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         'Need to unload this module
         Dim objUIClosedialog As New CloseClientDialog
-        Dim intDialoguResult As Integer
 
-        ' Show me the Close Dialog, so you can get the Dialog Result
-        intDialoguResult = objUIClosedialog.ShowDialog()
+        ' Show me the Close Dialog
+        objUIClosedialog.ShowDialog()
 
         ' Verify if we can close the form
         If closefm Then
