@@ -54,9 +54,9 @@ Partial Public Class frmReport
     Private Function GetFixedAsset_Details() As String
         Dim fixedassetTable As DataTable
         Dim fixedassetNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -81,13 +81,13 @@ Partial Public Class frmReport
         If fixedassetNoOfRows > 0 Then
             details_str = "FIXED ASSET" & vbCrLf & vbCrLf
             For i As Integer = 0 To fixedassetNoOfRows - 1
-                NameArray = Convert.ToString(fixedassetTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(fixedassetTable.Rows(i).Item(1))
+                itemName = Convert.ToString(fixedassetTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(fixedassetTable.Rows(i).Item(1))
                 totalAmount += Convert.ToDouble(fixedassetTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(fixedassetTable.Rows(i).Item(2))
+                itemDesc = Convert.ToString(fixedassetTable.Rows(i).Item(2))
                 ' FormatNumber without a digit count follows the regional settings, so 1234.5
                 ' shows as "1,234.50" under common English settings.
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Fixed Asset     " & FormatNumber(totalAmount)
         End If
@@ -95,11 +95,11 @@ Partial Public Class frmReport
     End Function
 
     Private Function GetCurrentAsset_Details() As String
-        Dim cssetTable As DataTable
-        Dim cssetNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim currentassetTable As DataTable
+        Dim currentassetNoOfRows As Integer
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -109,17 +109,17 @@ Partial Public Class frmReport
         v11DataAdapter.SelectCommand.Parameters.AddWithValue("f_USERID", USER_PATTERN(cmbUserID.Text))
         v11DataAdapter.Fill(v11DataSet)
         v11DataAdapter.SelectCommand.Parameters.Clear()
-        cssetTable = v11DataSet.Tables(0)
-        cssetNoOfRows = cssetTable.Rows.Count
+        currentassetTable = v11DataSet.Tables(0)
+        currentassetNoOfRows = currentassetTable.Rows.Count
 
-        If cssetNoOfRows > 0 Then
+        If currentassetNoOfRows > 0 Then
             details_str = "CURRENT ASSET" & vbCrLf & vbCrLf
-            For i As Integer = 0 To cssetNoOfRows - 1
-                NameArray = Convert.ToString(cssetTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(cssetTable.Rows(i).Item(1))
-                totalAmount += Convert.ToDouble(cssetTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(cssetTable.Rows(i).Item(2))
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+            For i As Integer = 0 To currentassetNoOfRows - 1
+                itemName = Convert.ToString(currentassetTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(currentassetTable.Rows(i).Item(1))
+                totalAmount += Convert.ToDouble(currentassetTable.Rows(i).Item(1))
+                itemDesc = Convert.ToString(currentassetTable.Rows(i).Item(2))
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Current Asset     " & FormatNumber(totalAmount)
         End If
@@ -129,9 +129,9 @@ Partial Public Class frmReport
     Private Function GetCash_Details() As String
         Dim cashTable As DataTable
         Dim cashNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -147,11 +147,11 @@ Partial Public Class frmReport
         If cashNoOfRows > 0 Then
             details_str = "CASH" & vbCrLf & vbCrLf
             For i As Integer = 0 To cashNoOfRows - 1
-                NameArray = Convert.ToString(cashTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(cashTable.Rows(i).Item(1))
+                itemName = Convert.ToString(cashTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(cashTable.Rows(i).Item(1))
                 totalAmount += Convert.ToDouble(cashTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(cashTable.Rows(i).Item(2))
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+                itemDesc = Convert.ToString(cashTable.Rows(i).Item(2))
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Cash     " & FormatNumber(totalAmount)
         End If
@@ -161,9 +161,9 @@ Partial Public Class frmReport
     Private Function GetLoan_Details() As String
         Dim loanTable As DataTable
         Dim loanNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -179,11 +179,11 @@ Partial Public Class frmReport
         If loanNoOfRows > 0 Then
             details_str = "LOAN" & vbCrLf & vbCrLf
             For i As Integer = 0 To loanNoOfRows - 1
-                NameArray = Convert.ToString(loanTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(loanTable.Rows(i).Item(1))
+                itemName = Convert.ToString(loanTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(loanTable.Rows(i).Item(1))
                 totalAmount += Convert.ToDouble(loanTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(loanTable.Rows(i).Item(2))
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+                itemDesc = Convert.ToString(loanTable.Rows(i).Item(2))
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Loan     " & FormatNumber(totalAmount)
         End If
@@ -193,9 +193,9 @@ Partial Public Class frmReport
     Private Function GetOtherExpense_Details() As String
         Dim othexpenTable As DataTable
         Dim othexpenNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -211,11 +211,11 @@ Partial Public Class frmReport
         If othexpenNoOfRows > 0 Then
             details_str = "OTHER EXPENSES" & vbCrLf & vbCrLf
             For i As Integer = 0 To othexpenNoOfRows - 1
-                NameArray = Convert.ToString(othexpenTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(othexpenTable.Rows(i).Item(1))
+                itemName = Convert.ToString(othexpenTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(othexpenTable.Rows(i).Item(1))
                 totalAmount += Convert.ToDouble(othexpenTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(othexpenTable.Rows(i).Item(2))
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+                itemDesc = Convert.ToString(othexpenTable.Rows(i).Item(2))
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Other Expenses     " & FormatNumber(totalAmount)
         End If
@@ -225,9 +225,9 @@ Partial Public Class frmReport
     Private Function GetCapital_Details() As String
         Dim capitalTable As DataTable
         Dim capitalNoOfRows As Integer
-        Dim NameArray As String
-        Dim TraceArray As String
-        Dim AmountArray As Double
+        Dim itemName As String
+        Dim itemDesc As String
+        Dim itemAmount As Double
         Dim totalAmount As Double
         Dim details_str As String = ""
 
@@ -243,11 +243,11 @@ Partial Public Class frmReport
         If capitalNoOfRows > 0 Then
             details_str = "CAPITAL" & vbCrLf & vbCrLf
             For i As Integer = 0 To capitalNoOfRows - 1
-                NameArray = Convert.ToString(capitalTable.Rows(i).Item(0))
-                AmountArray = Convert.ToDouble(capitalTable.Rows(i).Item(1))
+                itemName = Convert.ToString(capitalTable.Rows(i).Item(0))
+                itemAmount = Convert.ToDouble(capitalTable.Rows(i).Item(1))
                 totalAmount += Convert.ToDouble(capitalTable.Rows(i).Item(1))
-                TraceArray = Convert.ToString(capitalTable.Rows(i).Item(2))
-                details_str = details_str & NameArray & vbCrLf & FormatNumber(AmountArray) & "          (Description: " & TraceArray & ")" & vbCrLf
+                itemDesc = Convert.ToString(capitalTable.Rows(i).Item(2))
+                details_str = details_str & itemName & vbCrLf & FormatNumber(itemAmount) & "          (Description: " & itemDesc & ")" & vbCrLf
             Next
             details_str = details_str & vbCrLf & "Total Capital     " & FormatNumber(totalAmount)
         End If

@@ -21,34 +21,34 @@ Partial Public Class frmReport
         ' still records 0.
         Dim utFID(nor - 1) As String
         Dim utTC(nor - 1) As Double
-        Dim utID(nor - 1) As Int16
+        Dim utPG(nor - 1) As Int16
         Dim utTY(nor - 1) As Int16
         Dim utNO(nor - 1) As String
         Dim utDA(nor - 1) As Date
-        Dim utTI(nor - 1) As String
+        Dim utUID(nor - 1) As String
         Dim arrRnN(nor - 1) As Double
-        Dim utTT(nor - 1) As String
-        Dim utTA(nor - 1) As Double
-        Dim utD(nor - 1) As Double
+        Dim utTYN(nor - 1) As String
+        Dim utDSC(nor - 1) As Double
+        Dim utTAX(nor - 1) As Double
         Dim utNT(nor - 1) As Double
-        Dim utDA2(nor - 1) As Date
+        Dim utTM(nor - 1) As Date
         Dim xZ As Integer
         Dim runtot1 As Double
         For xZ = 0 To nor - 1
             utFID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(0))
             utTC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(1))
-            utID(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
+            utPG(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
             utTY(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(3))
             utNO(xZ) = Convert.ToString(v11tbl.Rows(xZ)(4))
             utDA(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(5))
-            utTI(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
-            utTA(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
-            utD(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
+            utUID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
+            utDSC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
+            utTAX(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
             utNT(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(9))
-            utTT(xZ) = Convert.ToString(v11tbl.Rows(xZ)(10))
-            ' Column 13 goes to ftime and column 6 goes to fuserid. The array names do not follow
-            ' the target columns, so keep the INSERT column list in step with these indexes.
-            utDA2(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
+            utTYN(xZ) = Convert.ToString(v11tbl.Rows(xZ)(10))
+            ' Column 13 goes to ftime and column 6 goes to fuserid; keep the INSERT column list in
+            ' step with these indexes.
+            utTM(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
 
             ' f_net is the net running total in the fdate, ftime order of the query. For example,
             ' nets of 10, 5.5 and 4 give 10, 15.5 and 19.5.
@@ -58,7 +58,7 @@ Partial Public Class frmReport
         Dim i As Integer
         For i = 0 To nor - 1
             v11DataAdapter.InsertCommand.CommandText = "INSERT INTO rptPrintC(fid,fprintc,fnoofpages,fprinttypeid,fnote,fdate,ftime,fuserid,fdiscount,ftax,fnettotal,ftypename,f_net)" & _
-            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utID(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utDA2(i) & "', '" & utTI(i).Replace("'", "''") & "', '" & utTA(i) & "', '" & utD(i) & "', '" & utNT(i) & "', '" & utTT(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
+            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utPG(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utTM(i) & "', '" & utUID(i).Replace("'", "''") & "', '" & utDSC(i) & "', '" & utTAX(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()
@@ -83,40 +83,40 @@ Partial Public Class frmReport
         nor = v11tbl.Rows.Count()
         Dim utFID(nor - 1) As String
         Dim utTC(nor - 1) As Double
-        Dim utID(nor - 1) As Int16
+        Dim utPG(nor - 1) As Int16
         Dim utTY(nor - 1) As Int16
         Dim utNO(nor - 1) As String
         Dim utDA(nor - 1) As Date
-        Dim utTI(nor - 1) As String
+        Dim utUID(nor - 1) As String
         Dim arrRnN(nor - 1) As Double
-        Dim utTT(nor - 1) As String
-        Dim utTA(nor - 1) As Double
-        Dim utD(nor - 1) As Double
+        Dim utTYN(nor - 1) As String
+        Dim utDSC(nor - 1) As Double
+        Dim utTAX(nor - 1) As Double
         Dim utNT(nor - 1) As Double
-        Dim utDA2(nor - 1) As Date
+        Dim utTM(nor - 1) As Date
         Dim xZ As Integer
         Dim runtot1 As Double
 
         For xZ = 0 To nor - 1
             utFID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(0))
             utTC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(1))
-            utID(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
+            utPG(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
             utTY(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(3))
             utNO(xZ) = Convert.ToString(v11tbl.Rows(xZ)(4))
             utDA(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(5))
-            utTI(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
-            utTA(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
-            utD(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
+            utUID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
+            utDSC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
+            utTAX(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
             utNT(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(9))
             runtot1 += utNT(xZ)
-            utTT(xZ) = Convert.ToString(v11tbl.Rows(xZ)(10))
-            utDA2(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
+            utTYN(xZ) = Convert.ToString(v11tbl.Rows(xZ)(10))
+            utTM(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
             arrRnN(xZ) = runtot1
         Next
         Dim i As Integer
         For i = 0 To nor - 1
             v11DataAdapter.InsertCommand.CommandText = "INSERT INTO rptScan(fid,fscan,fnoofpages,fscantypeid,fnote,fdate,ftime,fuserid,fdiscount,ftax,fnettotal,ftypename,f_net)" & _
-            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utID(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utDA2(i) & "', '" & utTI(i).Replace("'", "''") & "', '" & utTA(i) & "', '" & utD(i) & "', '" & utNT(i) & "', '" & utTT(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
+            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utPG(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utTM(i) & "', '" & utUID(i).Replace("'", "''") & "', '" & utDSC(i) & "', '" & utTAX(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()
@@ -139,32 +139,32 @@ Partial Public Class frmReport
         nor = v11tbl.Rows.Count()
         Dim utFID(nor - 1) As String
         Dim utTC(nor - 1) As Double
-        Dim utID(nor - 1) As Int16
+        Dim utPG(nor - 1) As Int16
         Dim utTY(nor - 1) As Int16
         Dim utNO(nor - 1) As String
         Dim utDA(nor - 1) As Date
-        Dim utTI(nor - 1) As String
+        Dim utUID(nor - 1) As String
         Dim arrRnN(nor - 1) As Double
         Dim utTYN(nor - 1) As String
-        Dim utTA(nor - 1) As Double
-        Dim utD(nor - 1) As Double
+        Dim utDSC(nor - 1) As Double
+        Dim utTAX(nor - 1) As Double
         Dim utNT(nor - 1) As Double
-        Dim utDA2(nor - 1) As Date
+        Dim utTM(nor - 1) As Date
         Dim xZ As Integer
         Dim runtot1 As Double
 
         For xZ = 0 To nor - 1
             utFID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(0))
             utTC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(1))
-            utID(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
+            utPG(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
             utTY(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(3))
             utNO(xZ) = Convert.ToString(v11tbl.Rows(xZ)(4))
             utDA(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(5))
-            utTI(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
-            utTA(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
-            utD(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
+            utUID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
+            utDSC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
+            utTAX(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
             utNT(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(9))
-            utDA2(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
+            utTM(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(13))
             runtot1 += utNT(xZ)
             arrRnN(xZ) = runtot1
             utTYN(xZ) = Convert.ToString(v11tbl.Rows(xZ)(10))
@@ -172,7 +172,7 @@ Partial Public Class frmReport
         Dim i As Integer
         For i = 0 To nor - 1
             v11DataAdapter.InsertCommand.CommandText = "INSERT INTO rptTypesetting(fid,ftypesetting,fnoofpages,ftypesettingtypeid,fnote,fdate,ftime,fuserid,fdiscount,ftax,fnettotal,ftypename,f_net)" & _
-            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utID(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utDA2(i) & "', '" & utTI(i).Replace("'", "''") & "', '" & utTA(i) & "', '" & utD(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
+            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utPG(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utTM(i) & "', '" & utUID(i).Replace("'", "''") & "', '" & utDSC(i) & "', '" & utTAX(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()
@@ -204,33 +204,33 @@ Partial Public Class frmReport
         nor = v11tbl.Rows.Count()
         Dim utFID(nor - 1) As String
         Dim utTC(nor - 1) As Double
-        Dim utID(nor - 1) As Int16
+        Dim utPG(nor - 1) As Int16
         Dim utTY(nor - 1) As Int16
         Dim utNO(nor - 1) As String
         Dim utDA(nor - 1) As Date
-        Dim utTI(nor - 1) As String
+        Dim utUID(nor - 1) As String
         Dim arrRnN(nor - 1) As Double
         Dim utTYN(nor - 1) As String
-        Dim utTA(nor - 1) As Double
-        Dim utD(nor - 1) As Double
+        Dim utDSC(nor - 1) As Double
+        Dim utTAX(nor - 1) As Double
         Dim utNT(nor - 1) As Double
-        Dim utDA2(nor - 1) As Date
+        Dim utTM(nor - 1) As Date
         Dim xZ As Integer
         Dim runtot1 As Double
         For xZ = 0 To nor - 1
             utFID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(0))
             utTC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(1))
-            utID(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
+            utPG(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(2))
             utTY(xZ) = Convert.ToInt16(v11tbl.Rows(xZ)(3))
             utNO(xZ) = Convert.ToString(v11tbl.Rows(xZ)(4))
             utDA(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(5))
-            utTI(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
-            utTA(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
-            utD(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
+            utUID(xZ) = Convert.ToString(v11tbl.Rows(xZ)(6))
+            utDSC(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(7))
+            utTAX(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(8))
             utNT(xZ) = Convert.ToDouble(v11tbl.Rows(xZ)(9))
             ' tbMyShop has one more column ahead of these than the other sales tables, so the time
             ' and type name come from 14 and 11 instead of 13 and 10.
-            utDA2(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(14))
+            utTM(xZ) = Convert.ToDateTime(v11tbl.Rows(xZ)(14))
             runtot1 += utNT(xZ)
             arrRnN(xZ) = runtot1
             utTYN(xZ) = Convert.ToString(v11tbl.Rows(xZ)(11))
@@ -238,7 +238,7 @@ Partial Public Class frmReport
         Dim i As Integer
         For i = 0 To nor - 1
             v11DataAdapter.InsertCommand.CommandText = "INSERT INTO rptMyShop(fid,famt,fitems,ftypeid,fnote,fdate,ftime,fuserid,fdiscount,ftax,fnettotal,ftypename,f_net)" & _
-            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utID(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utDA2(i) & "', '" & utTI(i).Replace("'", "''") & "', '" & utTA(i) & "', '" & utD(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
+            "VALUES('" & utFID(i).Replace("'", "''") & "' , '" & utTC(i) & "', '" & utPG(i) & "', '" & utTY(i) & "', '" & utNO(i).Replace("'", "''") & "', '" & utDA(i) & "', '" & utTM(i) & "', '" & utUID(i).Replace("'", "''") & "', '" & utDSC(i) & "', '" & utTAX(i) & "', '" & utNT(i) & "', '" & utTYN(i).Replace("'", "''") & "', '" & arrRnN(i) & "')"
             v11Connection.Open()
             v11DataAdapter.InsertCommand.ExecuteNonQuery()
             v11Connection.Close()

@@ -34,11 +34,11 @@ Partial Public Class frmReport
         ' easy access. Much like sql cursor...   
         'v11Dataset now holds tbEXPENSE records...
 
-        Dim trio As System.Data.DataTable
-        trio = v11DataSet.Tables(0)                                                       'Create a datatable object
+        Dim expenseTable As System.Data.DataTable
+        expenseTable = v11DataSet.Tables(0)                                                       'Create a datatable object
 
         Dim noOfRecords As Integer
-        noOfRecords = trio.Rows.Count
+        noOfRecords = expenseTable.Rows.Count
 
         '<*>----  Define arrays to hold the values of respective table fields
         Dim w_expenseid_a(noOfRecords - 1) As String                           'String
@@ -57,14 +57,14 @@ Partial Public Class frmReport
         Dim w_cumexpense As Double
         Dim i As Integer
         For i = 0 To noOfRecords - 1
-            w_expenseid_a(i) = Convert.ToString(trio.Rows(i).Item(0))           'pick from col0 of experm table
-            w_expense_a(i) = Convert.ToDouble(trio.Rows(i).Item(1))
-            w_expensetypeid_a(i) = Convert.ToInt16(trio.Rows(i).Item(2))
-            w_date_a(i) = Convert.ToDateTime(trio.Rows(i).Item(3))
-            w_time_a(i) = Convert.ToString(trio.Rows(i).Item(4))
-            w_userid_a(i) = Convert.ToString(trio.Rows(i).Item(7))
-            w_expenseitemno_a(i) = Convert.ToInt16(trio.Rows(i).Item(5))
-            w_f_net_a(i) = Convert.ToDateTime(trio.Rows(i).Item(8))
+            w_expenseid_a(i) = Convert.ToString(expenseTable.Rows(i).Item(0))           'pick from col0 of experm table
+            w_expense_a(i) = Convert.ToDouble(expenseTable.Rows(i).Item(1))
+            w_expensetypeid_a(i) = Convert.ToInt16(expenseTable.Rows(i).Item(2))
+            w_date_a(i) = Convert.ToDateTime(expenseTable.Rows(i).Item(3))
+            w_time_a(i) = Convert.ToString(expenseTable.Rows(i).Item(4))
+            w_userid_a(i) = Convert.ToString(expenseTable.Rows(i).Item(7))
+            w_expenseitemno_a(i) = Convert.ToInt16(expenseTable.Rows(i).Item(5))
+            w_f_net_a(i) = Convert.ToDateTime(expenseTable.Rows(i).Item(8))
             ' Running total in fetch order, e.g. expenses 10, 25, 5 give 10, 35, 40.
             w_cumexpense += w_expense_a(i)
             w_cumexpense_a(i) = w_cumexpense

@@ -28,22 +28,22 @@ Partial Public Class frmReport
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable
         tbl = v11DataSet.Tables(0)
-        Dim ncols As Integer = tbl.Rows.Count
+        Dim nrows As Integer = tbl.Rows.Count
         Dim x, i As Integer
         Dim cmd As String
         ' With no matching rows the bound is -1, giving empty arrays: nothing is inserted and the
         ' record count below is stored as 0.
-        Dim fst(ncols - 1), fstnote(ncols - 1), fstuid(ncols - 1) As String
-        Dim fnoofst(ncols - 1) As Integer
-        Dim fstdate(ncols - 1) As Date
-        For x = 0 To ncols - 1
+        Dim fst(nrows - 1), fstnote(nrows - 1), fstuid(nrows - 1) As String
+        Dim fnoofst(nrows - 1) As Integer
+        Dim fstdate(nrows - 1) As Date
+        For x = 0 To nrows - 1
             fst(x) = Convert.ToString(tbl.Rows(x).Item(0))
             fstnote(x) = Convert.ToString(tbl.Rows(x).Item(1))
             fnoofst(x) = Convert.ToInt16(tbl.Rows(x).Item(2))
             fstdate(x) = Convert.ToDateTime(tbl.Rows(x).Item(3))
             fstuid(x) = Convert.ToString(tbl.Rows(x).Item(4))
         Next
-        For i = 0 To ncols - 1
+        For i = 0 To nrows - 1
             cmd = "INSERT INTO rptStock_Type(fst,fstnote,fnoofst,fstdate,fstuid)" & _
             "VALUES(? , ?, '" & fnoofst(i) & "', '" & fstdate(i) & "', ?)"
             v11DataAdapter.InsertCommand.CommandText = cmd
@@ -59,7 +59,7 @@ Partial Public Class frmReport
         Next
         v11DataAdapter.InsertCommand.Parameters.Clear()
         ' this updates the no of record in the database
-        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & ncols & "', frpt_fromdate='" & dateFrom.Value.Date & _
+        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & nrows & "', frpt_fromdate='" & dateFrom.Value.Date & _
         "', frpt_todate='" & dateTo.Value.Date & "' WHERE f_id= 100"
         v11Connection.Open()
         v11DataAdapter.UpdateCommand.ExecuteNonQuery()
@@ -80,15 +80,15 @@ Partial Public Class frmReport
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable
         tbl = v11DataSet.Tables(0)
-        Dim ncols As Integer = tbl.Rows.Count
+        Dim nrows As Integer = tbl.Rows.Count
         Dim s, i As Integer
         Dim cmd As String
-        Dim fstockid(ncols - 1) As String
-        Dim ftotalstock(ncols - 1), fstocksold(ncols - 1), fstockremaining(ncols - 1), freorderlevel(ncols - 1) As Integer
-        Dim fstockamt(ncols - 1) As Double
-        Dim fdate(ncols - 1) As Date
-        Dim fst(ncols - 1), fuserid(ncols - 1) As String
-        For s = 0 To ncols - 1
+        Dim fstockid(nrows - 1) As String
+        Dim ftotalstock(nrows - 1), fstocksold(nrows - 1), fstockremaining(nrows - 1), freorderlevel(nrows - 1) As Integer
+        Dim fstockamt(nrows - 1) As Double
+        Dim fdate(nrows - 1) As Date
+        Dim fst(nrows - 1), fuserid(nrows - 1) As String
+        For s = 0 To nrows - 1
             fstockid(s) = Convert.ToString(tbl.Rows(s).Item(0))
             ' Convert.ToInt16 throws on values outside -32768 to 32767 and on nulls.
             ftotalstock(s) = Convert.ToInt16(tbl.Rows(s).Item(1))
@@ -101,7 +101,7 @@ Partial Public Class frmReport
             fst(s) = Convert.ToString(tbl.Rows(s).Item(7))
             fuserid(s) = Convert.ToString(tbl.Rows(s).Item(8))
         Next
-        For i = 0 To ncols - 1
+        For i = 0 To nrows - 1
             cmd = "INSERT INTO rptStockType(fstockid,ftotalstock,fstocksold,fstockremaining,fstockamt,freorderlevel,fdate,fuserid,fst)" & _
             "VALUES(? , '" & ftotalstock(i) & "', '" & fstocksold(i) & "', '" & fstockremaining(i) & "', '" & fstockamt(i) & "', '" & _
             freorderlevel(i) & "', '" & fdate(i) & "', ?, ?)"
@@ -116,7 +116,7 @@ Partial Public Class frmReport
         Next
         v11DataAdapter.InsertCommand.Parameters.Clear()
         ' this updates the no of record in the database
-        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & ncols & "', frpt_fromdate='" & dateFrom.Value.Date & _
+        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & nrows & "', frpt_fromdate='" & dateFrom.Value.Date & _
         "', frpt_todate='" & dateTo.Value.Date & "' WHERE f_id= 100"
         v11Connection.Open()
         v11DataAdapter.UpdateCommand.ExecuteNonQuery()
@@ -244,15 +244,15 @@ Partial Public Class frmReport
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable
         tbl = v11DataSet.Tables(0)
-        Dim ncols As Integer = tbl.Rows.Count
+        Dim nrows As Integer = tbl.Rows.Count
         Dim s, i As Integer
         Dim cmd As String
-        Dim fid(ncols - 1), fnote(ncols - 1), fuserid(ncols - 1) As String
+        Dim fid(nrows - 1), fnote(nrows - 1), fuserid(nrows - 1) As String
         ' These local arrays hide the form fields fdiscount and ftax inside this method.
-        Dim fcode(ncols - 1), fdiscount(ncols - 1), ftax(ncols - 1), fnettotal(ncols - 1) As Double
-        Dim fdate(ncols - 1) As Date
-        Dim sum, ftotal(ncols - 1) As Double
-        For s = 0 To ncols - 1
+        Dim fcode(nrows - 1), fdiscount(nrows - 1), ftax(nrows - 1), fnettotal(nrows - 1) As Double
+        Dim fdate(nrows - 1) As Date
+        Dim sum, ftotal(nrows - 1) As Double
+        For s = 0 To nrows - 1
             fid(s) = Convert.ToString(tbl.Rows(s).Item(0))
             fcode(s) = Convert.ToDouble(tbl.Rows(s).Item(1))
             fdate(s) = Convert.ToDateTime(tbl.Rows(s).Item(2))
@@ -266,7 +266,7 @@ Partial Public Class frmReport
             sum += fnettotal(s)
             ftotal(s) = sum
         Next
-        For i = 0 To ncols - 1
+        For i = 0 To nrows - 1
             cmd = "INSERT INTO rptCyberSale(fid,ftimecode,fdate,fuserid,fdiscount,ftax,fnettotal,fnote,f_net)" & _
             "VALUES(? , '" & fcode(i) & "', '" & fdate(i) & "', ?, '" & fdiscount(i) & "', '" & ftax(i) & "', '" & _
             fnettotal(i) & "', ?, '" & ftotal(i) & "')"
@@ -283,7 +283,7 @@ Partial Public Class frmReport
         Next
         v11DataAdapter.InsertCommand.Parameters.Clear()
         ' this updates the no of record in the database
-        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & ncols & "', frpt_fromdate='" & dateFrom.Value & _
+        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & nrows & "', frpt_fromdate='" & dateFrom.Value & _
         "', frpt_todate='" & dateTo.Value & "' WHERE f_id= 100"
         v11Connection.Open()
         v11DataAdapter.UpdateCommand.ExecuteNonQuery()
@@ -299,16 +299,16 @@ Partial Public Class frmReport
         v11DataAdapter.SelectCommand.Parameters.Clear()
         Dim tbl As DataTable
         tbl = v11DataSet.Tables(0)
-        Dim ncols As Integer = tbl.Rows.Count
+        Dim nrows As Integer = tbl.Rows.Count
         Dim s, i As Integer
         Dim cmd As String
-        Dim fid(ncols - 1), fnote(ncols - 1), fuserid(ncols - 1), ftypename(ncols - 1) As String
-        Dim ftype(ncols - 1), fnoofpages(ncols - 1) As Short
-        Dim fdate(ncols - 1), fdret(ncols - 1) As Date
-        Dim fprintbw(ncols - 1), fdiscount(ncols - 1), ftax(ncols - 1), fnettotal(ncols - 1) As Double
+        Dim fid(nrows - 1), fnote(nrows - 1), fuserid(nrows - 1), ftypename(nrows - 1) As String
+        Dim ftype(nrows - 1), fnoofpages(nrows - 1) As Short
+        Dim fdate(nrows - 1), ftime(nrows - 1) As Date
+        Dim fprintbw(nrows - 1), fdiscount(nrows - 1), ftax(nrows - 1), fnettotal(nrows - 1) As Double
         Dim sum As Double
-        Dim ftotal(ncols - 1) As Double
-        For s = 0 To ncols - 1
+        Dim ftotal(nrows - 1) As Double
+        For s = 0 To nrows - 1
             fid(s) = Convert.ToString(tbl.Rows(s).Item(0))
             fprintbw(s) = Convert.ToDouble(tbl.Rows(s).Item(1))
             fnoofpages(s) = Convert.ToInt16(tbl.Rows(s).Item(2))
@@ -322,16 +322,16 @@ Partial Public Class frmReport
             ftypename(s) = Convert.ToString(tbl.Rows(s).Item(10))
             ' Column 13 goes into the ftime column of the report table, so tbPRINTBW needs at
             ' least 14 columns; columns 11 and 12 are not copied.
-            fdret(s) = Convert.ToDateTime(tbl.Rows(s).Item(13))
+            ftime(s) = Convert.ToDateTime(tbl.Rows(s).Item(13))
             ' Same running total as the internet-café sales: each f_net is the sum of fnettotal up
             ' to and including that row.
             sum += fnettotal(s)
             ftotal(s) = sum
         Next
-        For i = 0 To ncols - 1
+        For i = 0 To nrows - 1
             cmd = "INSERT INTO rptPrintBW(fid,fprintbw,fnoofpages,fprinttypeid,fnote,fdate,ftime,fuserid,fdiscount,ftax,fnettotal,ftypename,f_net)" & _
             "VALUES(? , '" & fprintbw(i) & "', '" & fnoofpages(i) & "', '" & _
-            ftype(i) & "', ?, '" & fdate(i) & "', '" & fdret(i) & "', ?, '" & fdiscount(i) & "', '" & _
+            ftype(i) & "', ?, '" & fdate(i) & "', '" & ftime(i) & "', ?, '" & fdiscount(i) & "', '" & _
             ftax(i) & "', '" & fnettotal(i) & "', ?, '" & ftotal(i) & "')"
             v11DataAdapter.InsertCommand.CommandText = cmd
             v11DataAdapter.InsertCommand.Parameters.Clear()
@@ -346,7 +346,7 @@ Partial Public Class frmReport
         Next
         v11DataAdapter.InsertCommand.Parameters.Clear()
         ' this updates the no of record in the database
-        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & ncols & "', frpt_fromdate='" & dateFrom.Value & _
+        v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbOFFICE SET f_norecords='" & nrows & "', frpt_fromdate='" & dateFrom.Value & _
         "', frpt_todate='" & dateTo.Value & "' WHERE f_id= 100"
         v11Connection.Open()
         v11DataAdapter.UpdateCommand.ExecuteNonQuery()

@@ -26,8 +26,8 @@ Partial Public Class frmReport
         Dim i, j, k, y, n As Integer
         Dim dt2, dt3 As DataTable
         Dim fmisctypeid() As Int16
-        Dim fmiscship() As Double
-        Dim fmisctest() As String
+        Dim fmisctotal() As Double
+        Dim fmiscname() As String
         Dim q, r, s As Integer
         Dim exptypeid() As Int16
         Dim exptotalss() As Double
@@ -275,8 +275,8 @@ Partial Public Class frmReport
         dt5a = v11DataSet.Tables(0)
         row5a = dt5a.Rows.Count
         fmisctypeid = New Int16((row5a - 1)) {}
-        fmisctest = New String((row5a - 1)) {}
-        fmiscship = New Double((row5a - 1)) {}
+        fmiscname = New String((row5a - 1)) {}
+        fmisctotal = New Double((row5a - 1)) {}
 
         For i = 0 To row5a - 1
             fmisctypeid(i) = Convert.ToInt16(dt5a.Rows(i).Item(0))
@@ -287,7 +287,7 @@ Partial Public Class frmReport
             v11DataAdapter.Fill(v11DataSet)
             dt20 = v11DataSet.Tables(0)
             ' Each fmiscitemid needs a row in tbMISCELLANEOUSTYPE, or Rows(0) throws.
-            fmisctest(j) = Convert.ToString(dt20.Rows(0).Item(0))
+            fmiscname(j) = Convert.ToString(dt20.Rows(0).Item(0))
         Next
         For i = 0 To row5a - 1
             v11DataSet.Reset()
@@ -305,11 +305,11 @@ Partial Public Class frmReport
                 disc += Convert.ToDouble(dt17.Rows(r).Item(1))
                 tax += Convert.ToDouble(dt17.Rows(r).Item(2))
             Next
-            fmiscship(i) = misc
+            fmisctotal(i) = misc
         Next
         For c = 0 To row5a - 1
-            If (fmiscship(c)) <> 0 Then
-                misctypestr = misctypestr & fmisctest(c) & " = " & FormatNumber(fmiscship(c)) & " "
+            If (fmisctotal(c)) <> 0 Then
+                misctypestr = misctypestr & fmiscname(c) & " = " & FormatNumber(fmisctotal(c)) & " "
             End If
         Next
 

@@ -15,7 +15,7 @@ Partial Public Class frmReport
         Dim rs5 As DataTable
         Dim rs16 As DataTable
         Dim rs1 As DataTable
-        Dim S_Tax As Double = 0
+        Dim S_Expenses As Double = 0
         Dim S_SheetsUsed As Integer = 0
         Dim GrandTotalDiscount As Double = 0
         Dim GrandTotalTax As Double = 0
@@ -363,10 +363,10 @@ Partial Public Class frmReport
         v11DataAdapter.Fill(v11DataSet)
         rs2 = v11DataSet.Tables(0)
         Dim rowat4 As Int32 = rs2.Rows.Count
-        Dim [type]() As Int64
-        ReDim [type](0 To rowat4 - 1)
-        Dim type1() As String
-        ReDim type1(0 To rowat4 - 1)
+        Dim colourtype() As Int64
+        ReDim colourtype(0 To rowat4 - 1)
+        Dim colourtype1() As String
+        ReDim colourtype1(0 To rowat4 - 1)
         Dim idrNetColour() As Double
         ReDim idrNetColour(0 To rowat4 - 1)
         Dim idrDiscColour() As Double
@@ -376,20 +376,20 @@ Partial Public Class frmReport
         Dim Sheet_color() As Long
         ReDim Sheet_color(0 To rowat4 - 1)
         For i As Int32 = 0 To rowat4 - 1
-            [type](i) = Convert.ToInt64(rs2.Rows(i).Item(0))
+            colourtype(i) = Convert.ToInt64(rs2.Rows(i).Item(0))
         Next
 
         For i As Int32 = 0 To rowat4 - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fprintctype FROM tbPRINTCTYPE WHERE fprinttypeid  = " & [type](i)
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fprintctype FROM tbPRINTCTYPE WHERE fprinttypeid  = " & colourtype(i)
             v11DataAdapter.Fill(v11DataSet)
             rs3 = v11DataSet.Tables(0)
-            type1(i) = Convert.ToString(rs3.Rows(0).Item(0))
+            colourtype1(i) = Convert.ToString(rs3.Rows(0).Item(0))
         Next
 
         For i As Int32 = 0 To rowat4 - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '" & userIdFilter & "' and fprinttypeid= " & [type](i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPRINTC WHERE fuserid LIKE '" & userIdFilter & "' and fprinttypeid= " & colourtype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat6 As Int32 = rs9.Rows.Count
@@ -415,7 +415,7 @@ Partial Public Class frmReport
         rtbServices_COLOUR = "COLOUR PRINTING SERVICE" & vbNewLine & vbNewLine
         For i As Int32 = 0 To rowat4 - 1
             If idrNetColour(i) <> 0 Then
-                rtbServices_COLOUR = rtbServices_COLOUR & type1(i) & "     " & FormatNumber(idrNetColour(i), 2) & "          (Discount = " & FormatNumber(idrDiscColour(i), 2) & "          Tax = " & FormatNumber(idrTaxColor(i), 2) & "          Sheets used = " & FormatNumber(Sheet_color(i), 0) & ")" & vbNewLine
+                rtbServices_COLOUR = rtbServices_COLOUR & colourtype1(i) & "     " & FormatNumber(idrNetColour(i), 2) & "          (Discount = " & FormatNumber(idrDiscColour(i), 2) & "          Tax = " & FormatNumber(idrTaxColor(i), 2) & "          Sheets used = " & FormatNumber(Sheet_color(i), 0) & ")" & vbNewLine
             End If
         Next
         rtbServices_COLOUR = rtbServices_COLOUR & vbNewLine & "Total Colour Printing Service Sales" & vbNewLine & FormatNumber(idrNetTotalColour, 2) & "          (Total Discount = " & FormatNumber(idrDiscountColour, 2) & "          Total Tax = " & FormatNumber(idrTaxColour, 2) & "          Total Sheets used = " & FormatNumber(idrSheetsUsedColour, 0) & ")"
@@ -715,27 +715,27 @@ Partial Public Class frmReport
         v11DataAdapter.Fill(v11DataSet)
         rs2 = v11DataSet.Tables(0)
         Dim rowat_tbPhotocopy As Int32 = rs2.Rows.Count
-        Dim [ctype](0 To rowat_tbPhotocopy - 1) As Int64
-        Dim ctype1(0 To rowat_tbPhotocopy - 1) As String
+        Dim pctype(0 To rowat_tbPhotocopy - 1) As Int64
+        Dim pctype1(0 To rowat_tbPhotocopy - 1) As String
         Dim nt_tbPhotocopy(0 To rowat_tbPhotocopy - 1) As Double
         Dim dsc_tbPhotocopy(0 To rowat_tbPhotocopy - 1) As Double
         Dim tx_tbPhotocopy(0 To rowat_tbPhotocopy - 1) As Double
         Dim sheets_tbPhotocopy(0 To rowat_tbPhotocopy - 1) As Long
 
         For i As Int32 = 0 To rowat_tbPhotocopy - 1
-            [ctype](i) = Convert.ToInt64(rs2.Rows(i).Item(0))
+            pctype(i) = Convert.ToInt64(rs2.Rows(i).Item(0))
         Next
         For i As Int32 = 0 To rowat_tbPhotocopy - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fphotocopytype FROM tbPHOTOCOPYTYPE WHERE fphotocopytypeid = " & [ctype](i)
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fphotocopytype FROM tbPHOTOCOPYTYPE WHERE fphotocopytypeid = " & pctype(i)
             v11DataAdapter.Fill(v11DataSet)
             rs3 = v11DataSet.Tables(0)
-            ctype1(i) = Convert.ToString(rs3.Rows(0).Item(0))
+            pctype1(i) = Convert.ToString(rs3.Rows(0).Item(0))
         Next
 
         For i As Int32 = 0 To rowat_tbPhotocopy - 1
             v11DataSet.Reset()
-            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '" & userIdFilter & "' and fphotocopytypeid= " & [ctype](i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
+            v11DataAdapter.SelectCommand.CommandText = "SELECT fnettotal,fdiscount,ftax, fnoofpages FROM tbPHOTOCOPY WHERE fuserid LIKE '" & userIdFilter & "' and fphotocopytypeid= " & pctype(i) & " and fdate >= #" & JET_DATE(dateFrom.Value) & "# and fdate <= #" & JET_DATE(dateTo.Value) & "#"
             v11DataAdapter.Fill(v11DataSet)
             rs9 = v11DataSet.Tables(0)
             Dim rowat6 As Int32 = rs9.Rows.Count
@@ -761,7 +761,7 @@ Partial Public Class frmReport
         rtb_PHOTOCOPY_Services = "PHOTOCOPY SERVICE" & vbNewLine & vbNewLine
         For i As Int32 = 0 To rowat_tbPhotocopy - 1
             If nt_tbPhotocopy(i) <> 0 Then
-                rtb_PHOTOCOPY_Services = rtb_PHOTOCOPY_Services & ctype1(i) & "     " & FormatNumber(nt_tbPhotocopy(i), 2) & "          (Discount = " & FormatNumber(dsc_tbPhotocopy(i), 2) & "          Tax = " & FormatNumber(tx_tbPhotocopy(i), 2) & "          Sheets used = " & FormatNumber(sheets_tbPhotocopy(i), 0) & ")" & vbNewLine
+                rtb_PHOTOCOPY_Services = rtb_PHOTOCOPY_Services & pctype1(i) & "     " & FormatNumber(nt_tbPhotocopy(i), 2) & "          (Discount = " & FormatNumber(dsc_tbPhotocopy(i), 2) & "          Tax = " & FormatNumber(tx_tbPhotocopy(i), 2) & "          Sheets used = " & FormatNumber(sheets_tbPhotocopy(i), 0) & ")" & vbNewLine
             End If
         Next
         rtb_PHOTOCOPY_Services = rtb_PHOTOCOPY_Services & vbNewLine & "Total Photocopy Service Sales" & vbNewLine & FormatNumber(idrNtPhotocopy, 2) & "          (Total Discount = " & FormatNumber(idrDscPhotocopy, 2) & "          Total Tax = " & FormatNumber(idrTaxPhotocopy, 2) & ")"
@@ -798,9 +798,8 @@ Partial Public Class frmReport
         Dim rowat14 As Int32 = rs5.Rows.Count
 
         For i As Int32 = 0 To rowat14 - 1
-            ' Here S_Tax is the running sum of tbEXPENSE.fexpense for the user and range. It is
-            ' printed as Total Expenses and is not added to GrandTotalTax.
-            S_Tax = S_Tax + Convert.ToDouble(rs5.Rows(i).Item(0))
+            ' The running sum of tbEXPENSE.fexpense for the user and range; not added to GrandTotalTax.
+            S_Expenses = S_Expenses + Convert.ToDouble(rs5.Rows(i).Item(0))
         Next
         '-------------------------------------------------------------------------------
         '                                                   MISCELLANEOUS
@@ -913,7 +912,7 @@ Partial Public Class frmReport
         ' The printed total comes from the single tbEXPENSE query run before the miscellaneous
         ' section, not from summing amount_ex. Types with a zero sum are hidden above but still
         ' count toward this figure.
-        rtbExpense = rtbExpense & vbNewLine & "Total Expenses" & vbNewLine & FormatNumber(S_Tax, -1)
+        rtbExpense = rtbExpense & vbNewLine & "Total Expenses" & vbNewLine & FormatNumber(S_Expenses, -1)
 
 
         ' The summary holds discount and tax summed over stock, cyber, black and white, colour,
