@@ -12,10 +12,10 @@ Partial Public Class frmMotherboard
                 v11DataSet.Reset()
                 v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbCYBEROPTION"
                 v11DataAdapter.Fill(v11DataSet)
-                Dim workemp2 As DataTable = v11DataSet.Tables(0)
+                Dim tbCyberOption As DataTable = v11DataSet.Tables(0)
                 'first check if automatic cyber sales is on
-                If workemp2.Rows.Count = 1 Then
-                    If Convert.ToString(workemp2.Rows(0)(0)) = "On" Then
+                If tbCyberOption.Rows.Count = 1 Then
+                    If Convert.ToString(tbCyberOption.Rows(0)(0)) = "On" Then
                         MsgBox("Automatic Cyber Sales is on. Sales will be inputed automatically.", MsgBoxStyle.Exclamation, "Cyber Sales")
                         Exit Sub
                     End If
@@ -24,12 +24,12 @@ Partial Public Class frmMotherboard
                 v11DataSet.Reset()
                 v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbCYBER WHERE fdate = #" & dateCyber.Text & "#"
                 v11DataAdapter.Fill(v11DataSet)
-                Dim workemp As DataTable = v11DataSet.Tables(0) 'check if a record exists
+                Dim tbCyberDay As DataTable = v11DataSet.Tables(0) 'check if a record exists
                 Dim cyberid As String
                 Dim csaletype As String
                 csaletype = "Manual" 'do not change!
-                If workemp.Rows.Count > 0 Then 'update record
-                    cyberid = Convert.ToString(workemp.Rows(0)(0))
+                If tbCyberDay.Rows.Count > 0 Then 'update record
+                    cyberid = Convert.ToString(tbCyberDay.Rows(0)(0))
                     txtCyberID.Text = cyberid
 
                     v11DataAdapter.UpdateCommand.CommandText = "UPDATE tbCYBER SET ftimecode='" & Val(txtCyberAmount.Text) & "',fnettotal='" & Val(txtCyberAmount.Text) & "', fnote='" & csaletype & "', fdate='" & dateCyber.Value.Date & "', fdiscount='" & 0 & "', ftax='" & 0 & "', fuserid='" & fappuserid & "' WHERE fid= '" & cyberid & "'"

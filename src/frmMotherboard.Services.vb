@@ -13,28 +13,28 @@ Partial Public Class frmMotherboard
         v11DataSet.Reset()
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbOFFICE"
         v11DataAdapter.Fill(v11DataSet)
-        Dim dt4 As DataTable = v11DataSet.Tables(0)
+        Dim tbOffice As DataTable = v11DataSet.Tables(0)
 
         ' Only exactly one office row is read. With zero or several rows every office field keeps
         ' its earlier value.
-        If dt4.Rows.Count = 1 Then
+        If tbOffice.Rows.Count = 1 Then
             ' Columns are read by position, not name, so the column order of tbOFFICE must not
             ' change. Columns 10 to 12 and 14 are not read.
-            f_name = dt4.Rows(0).Item(1)
-            f_address = dt4.Rows(0).Item(2)
-            f_towncity = dt4.Rows(0).Item(3)
-            f_telephone = dt4.Rows(0).Item(4)
-            f_owner = dt4.Rows(0).Item(5)
-            f_website = dt4.Rows(0).Item(6)
-            f_email = dt4.Rows(0).Item(7)
-            f_login_no = dt4.Rows(0).Item(8)
-            floggingstatus = dt4.Rows(0).Item(9)
-            f_emailpass = dt4.Rows(0).Item(13)
+            f_name = tbOffice.Rows(0).Item(1)
+            f_address = tbOffice.Rows(0).Item(2)
+            f_towncity = tbOffice.Rows(0).Item(3)
+            f_telephone = tbOffice.Rows(0).Item(4)
+            f_owner = tbOffice.Rows(0).Item(5)
+            f_website = tbOffice.Rows(0).Item(6)
+            f_email = tbOffice.Rows(0).Item(7)
+            f_login_no = tbOffice.Rows(0).Item(8)
+            floggingstatus = tbOffice.Rows(0).Item(9)
+            f_emailpass = tbOffice.Rows(0).Item(13)
             ' The stored value is divided by 1000, so 30000 in the table gives 30.
-            f_time_login = (dt4.Rows(0).Item(15)) / 1000
-            f_business = dt4.Rows(0).Item(17)
-            f_cyber_cafe = dt4.Rows(0).Item(18)
-            f_first_use = dt4.Rows(0).Item(16)
+            f_time_login = (tbOffice.Rows(0).Item(15)) / 1000
+            f_business = tbOffice.Rows(0).Item(17)
+            f_cyber_cafe = tbOffice.Rows(0).Item(18)
+            f_first_use = tbOffice.Rows(0).Item(16)
             'WE HAVE SHIFTED ALL THE END DATES TO ACTIVATION DATES 17 TO 16
         End If
         ' This runs even when the row count is not 1, so loginAttempt then takes whatever
@@ -49,43 +49,43 @@ Partial Public Class frmMotherboard
         ' query's result.
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbAUTOEMAIL"
         v11DataAdapter.Fill(v11DataSet)
-        Dim dt5 As DataTable = v11DataSet.Tables(0)
+        Dim tbAutoEmail As DataTable = v11DataSet.Tables(0)
 
         ' Only a single row is read. Otherwise all eight time and enable pairs and f_email_to keep
         ' their earlier values.
-        If dt5.Rows.Count = 1 Then
+        If tbAutoEmail.Rows.Count = 1 Then
             ' Columns 0 to 15 are read as alternating time and enable pairs, with the recipient in
             ' column 16. The table's column order must match.
-            time_1 = dt5.Rows(0).Item(0)
-            enable1 = dt5.Rows(0).Item(1)
-            time_2 = dt5.Rows(0).Item(2)
-            enable2 = dt5.Rows(0).Item(3)
-            time_3 = dt5.Rows(0).Item(4)
-            enable3 = dt5.Rows(0).Item(5)
-            time_4 = dt5.Rows(0).Item(6)
-            enable4 = dt5.Rows(0).Item(7)
-            time_5 = dt5.Rows(0).Item(8)
-            enable5 = dt5.Rows(0).Item(9)
-            time_6 = dt5.Rows(0).Item(10)
-            enable6 = dt5.Rows(0).Item(11)
-            time_7 = dt5.Rows(0).Item(12)
-            enable7 = dt5.Rows(0).Item(13)
-            time_8 = dt5.Rows(0).Item(14)
-            enable8 = dt5.Rows(0).Item(15)
-            f_email_to = dt5.Rows(0).Item(16)
+            time_1 = tbAutoEmail.Rows(0).Item(0)
+            enable1 = tbAutoEmail.Rows(0).Item(1)
+            time_2 = tbAutoEmail.Rows(0).Item(2)
+            enable2 = tbAutoEmail.Rows(0).Item(3)
+            time_3 = tbAutoEmail.Rows(0).Item(4)
+            enable3 = tbAutoEmail.Rows(0).Item(5)
+            time_4 = tbAutoEmail.Rows(0).Item(6)
+            enable4 = tbAutoEmail.Rows(0).Item(7)
+            time_5 = tbAutoEmail.Rows(0).Item(8)
+            enable5 = tbAutoEmail.Rows(0).Item(9)
+            time_6 = tbAutoEmail.Rows(0).Item(10)
+            enable6 = tbAutoEmail.Rows(0).Item(11)
+            time_7 = tbAutoEmail.Rows(0).Item(12)
+            enable7 = tbAutoEmail.Rows(0).Item(13)
+            time_8 = tbAutoEmail.Rows(0).Item(14)
+            enable8 = tbAutoEmail.Rows(0).Item(15)
+            f_email_to = tbAutoEmail.Rows(0).Item(16)
         End If
         'enableBackup, backupFolder, backupTime
         v11DataSet.Reset()
         ' The second Reset is required here too, or Tables(0) would still be tbAUTOEMAIL.
         v11DataAdapter.SelectCommand.CommandText = "SELECT * FROM tbAUTOBACKUP"
         v11DataAdapter.Fill(v11DataSet)
-        Dim dt6 As DataTable = v11DataSet.Tables(0)
+        Dim tbAutoBackup As DataTable = v11DataSet.Tables(0)
 
         ' Backup settings change only when tbAUTOBACKUP holds exactly one row.
-        If dt6.Rows.Count = 1 Then
-            enableBackup = dt6.Rows(0).Item(0)
-            backupFolder = dt6.Rows(0).Item(1)
-            backupTime = dt6.Rows(0).Item(2)
+        If tbAutoBackup.Rows.Count = 1 Then
+            enableBackup = tbAutoBackup.Rows(0).Item(0)
+            backupFolder = tbAutoBackup.Rows(0).Item(1)
+            backupTime = tbAutoBackup.Rows(0).Item(2)
         End If
 
     End Sub

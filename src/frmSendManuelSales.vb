@@ -34,10 +34,10 @@ Public Class frmSendManuelSales
         Dim i, z, codeCounter, countlEntries As Integer
         Dim _totalSheets As Integer = 0
         Dim _tbCURRENCY, _tbOffice, _tbCYBER, _tbPHOTOCOPY, _tbSCAN, _tbTS, _tbBINDING, _tbLAMINATE, _tbMISCELLANEOUS, _tbEXPENSE As DataTable
-        Dim rev1, _valueRev, adRev As Double
-        Dim _minInactive, _mixtotal As Double
+        Dim revenueShop, shopSales, miscSales As Double
+        Dim expenseTotal, laminatingSales As Double
         Dim cyberSales, bwSales, cSales, typeSales, scanningSales, photocopySales As Double
-        Dim mess130, mess150, mess170, mess180, mess190, mess240, mess260, mess300, mess310, mess320, mess330 As String
+        Dim bindingLine, cyberLine, typesettingLine, scanningLine, photocopyLine, laminatingLine, expenseLine, printColourLine, printBWLine, miscLine, shopLine As String
 
         'get currency
         v11DataSet.Reset()
@@ -58,7 +58,7 @@ Public Class frmSendManuelSales
         _tbCYBER = v11DataSet.Tables(0)
         codeCounter = _tbCYBER.Rows.Count
         For i = 0 To codeCounter - 1
-            _valueRev += Convert.ToDouble(_tbCYBER.Rows(i)(0))
+            shopSales += Convert.ToDouble(_tbCYBER.Rows(i)(0))
         Next
         ' get shop type
         v11DataSet.Reset()
@@ -95,11 +95,11 @@ Public Class frmSendManuelSales
             _tbCYBER = v11DataSet.Tables(0)
             ' display shop details
             countlEntries = _tbCYBER.Rows.Count
-            rev1 = 0.0
+            revenueShop = 0.0
             For z = 0 To countlEntries - 1
-                rev1 += Convert.ToDouble(_tbCYBER.Rows(z)(0))
+                revenueShop += Convert.ToDouble(_tbCYBER.Rows(z)(0))
             Next
-            _revenue(i) = rev1
+            _revenue(i) = revenueShop
         Next
         Dim _firstLine As String = "____________________ =   "
         For i = 0 To codeCounter - 1
@@ -195,8 +195,7 @@ Public Class frmSendManuelSales
         _tbLAMINATE = v11DataSet.Tables(0)
         countlEntries = _tbLAMINATE.Rows.Count
         For i = 0 To countlEntries - 1
-            ' _mixtotal holds the laminating total.
-            _mixtotal += Convert.ToDouble(_tbLAMINATE.Rows(i)(0))
+            laminatingSales += Convert.ToDouble(_tbLAMINATE.Rows(i)(0))
         Next
 
 
@@ -220,7 +219,7 @@ Public Class frmSendManuelSales
         _tbMISCELLANEOUS = v11DataSet.Tables(0)
         countlEntries = _tbMISCELLANEOUS.Rows.Count
         For i = 0 To countlEntries - 1
-            adRev += Convert.ToDouble(_tbMISCELLANEOUS.Rows(i)(0))
+            miscSales += Convert.ToDouble(_tbMISCELLANEOUS.Rows(i)(0))
         Next
 
         '------------EXPENSE----------------
@@ -231,9 +230,8 @@ Public Class frmSendManuelSales
         _tbEXPENSE = v11DataSet.Tables(0)
         countlEntries = _tbEXPENSE.Rows.Count
         For i = 0 To countlEntries - 1
-            ' _minInactive holds the expense total and is the only amount subtracted from net
-            ' sales.
-            _minInactive += Convert.ToDouble(_tbEXPENSE.Rows(i)(0))
+            ' The expense total is the only amount subtracted from net sales.
+            expenseTotal += Convert.ToDouble(_tbEXPENSE.Rows(i)(0))
         Next
 
         '-------------------MISCELLANEOUS--------------------------------
@@ -345,7 +343,7 @@ Public Class frmSendManuelSales
         ' FormatNumber returns text such as "1,234.50", which is converted back to Double, so the
         ' result is rounded to 2 places. Example: cyber 100 + bw 50 + misc 20 + shop 40 - expense
         ' 30 = 180.
-        myNetSales = FormatNumber(cyberSales + bwSales + cSales + scanningSales + typeSales + bindingSun + _mixtotal + photocopySales + adRev - _minInactive + _valueRev, 2)
+        myNetSales = FormatNumber(cyberSales + bwSales + cSales + scanningSales + typeSales + bindingSun + laminatingSales + photocopySales + miscSales - expenseTotal + shopSales, 2)
 
         Dim reportBegins As String = "                    Report Begins"
         Dim reportEnds As String = "                    Report Ends"
@@ -370,63 +368,63 @@ Public Class frmSendManuelSales
 
         '----------CYBER---------------
         If cyberSales > 0 Then
-            mess150 = "Cyber (Sync Sales from CCP)" & vbNewLine & _firstLine4 + FormatNumber(cyberSales) & vbNewLine
+            cyberLine = "Cyber (Sync Sales from CCP)" & vbNewLine & _firstLine4 + FormatNumber(cyberSales) & vbNewLine
         Else
-            mess150 = ""
+            cyberLine = ""
         End If
 
         If bwSales > 0 Then
-            mess310 = "Black and White Printing" & vbNewLine & _firstLine4 + FormatNumber(bwSales) & vbNewLine
+            printBWLine = "Black and White Printing" & vbNewLine & _firstLine4 + FormatNumber(bwSales) & vbNewLine
         Else
-            mess310 = ""
+            printBWLine = ""
         End If
         If cSales > 0 Then
-            mess300 = "Colour Printing" & vbNewLine & _firstLine4 + FormatNumber(cSales) & vbNewLine
+            printColourLine = "Colour Printing" & vbNewLine & _firstLine4 + FormatNumber(cSales) & vbNewLine
         Else
-            mess300 = ""
+            printColourLine = ""
         End If
 
         If scanningSales > 0 Then
-            mess180 = "Scanning" & vbNewLine & _firstLine4 + FormatNumber(scanningSales) & vbNewLine
+            scanningLine = "Scanning" & vbNewLine & _firstLine4 + FormatNumber(scanningSales) & vbNewLine
         Else
-            mess180 = ""
+            scanningLine = ""
         End If
         If typeSales > 0 Then
-            mess170 = "Typesetting" & vbNewLine & _firstLine4 + FormatNumber(typeSales) & vbNewLine
+            typesettingLine = "Typesetting" & vbNewLine & _firstLine4 + FormatNumber(typeSales) & vbNewLine
         Else
-            mess170 = ""
+            typesettingLine = ""
         End If
         If bindingSun > 0 Then
-            mess130 = "Binding" & vbNewLine & _firstLine4 + FormatNumber(bindingSun) & vbNewLine
+            bindingLine = "Binding" & vbNewLine & _firstLine4 + FormatNumber(bindingSun) & vbNewLine
         Else
-            mess130 = ""
+            bindingLine = ""
         End If
-        If _mixtotal > 0 Then
-            mess240 = "Laminating" & vbNewLine & _firstLine4 + FormatNumber(_mixtotal) & vbNewLine
+        If laminatingSales > 0 Then
+            laminatingLine = "Laminating" & vbNewLine & _firstLine4 + FormatNumber(laminatingSales) & vbNewLine
         Else
-            mess240 = ""
+            laminatingLine = ""
         End If
         If photocopySales > 0 Then
-            mess190 = "Photocopy" & vbNewLine & _firstLine4 + FormatNumber(photocopySales) & vbNewLine
+            photocopyLine = "Photocopy" & vbNewLine & _firstLine4 + FormatNumber(photocopySales) & vbNewLine
         Else
-            mess190 = ""
+            photocopyLine = ""
         End If
 
-        If adRev > 0 Then
+        If miscSales > 0 Then
             ' The asterisk marks the three categories that can have a details section below.
-            mess320 = "*Miscellaneous" & vbNewLine & _firstLine4 + FormatNumber(adRev) & vbNewLine
+            miscLine = "*Miscellaneous" & vbNewLine & _firstLine4 + FormatNumber(miscSales) & vbNewLine
         Else
-            mess320 = ""
+            miscLine = ""
         End If
-        If _minInactive > 0 Then
-            mess260 = "*Expense" & vbNewLine & _firstLine4 + FormatNumber(_minInactive) & vbNewLine
+        If expenseTotal > 0 Then
+            expenseLine = "*Expense" & vbNewLine & _firstLine4 + FormatNumber(expenseTotal) & vbNewLine
         Else
-            mess260 = ""
+            expenseLine = ""
         End If
-        If _valueRev > 0 Then
-            mess330 = "*My Shop (Product Sales)" & vbNewLine & _firstLine4 + FormatNumber(_valueRev) & vbNewLine
+        If shopSales > 0 Then
+            shopLine = "*My Shop (Product Sales)" & vbNewLine & _firstLine4 + FormatNumber(shopSales) & vbNewLine
         Else
-            mess330 = ""
+            shopLine = ""
         End If
 
         ' The net line is always printed, even when zero.
@@ -459,7 +457,7 @@ Public Class frmSendManuelSales
         _SALESMSG = line_sample & vbNewLine & reportBegins & vbNewLine & line_sample & vbNewLine & _
         officeName & vbNewLine & "Monitoring Status :: " & active & vbNewLine & _
         "Transaction Period" & vbNewLine & "(" & dateFrom.Value.ToString & " → " & dateTo.Value.ToString & ")" & vbNewLine & _
-        "Currency :: " & curMs & " and " & curSs & sheetsUsed & vbNewLine & line_sample & vbNewLine & mess150 & mess310 & mess300 & mess180 & mess170 & mess130 & mess240 & mess190 & mess320 & mess260 & mess330 & _
+        "Currency :: " & curMs & " and " & curSs & sheetsUsed & vbNewLine & line_sample & vbNewLine & cyberLine & printBWLine & printColourLine & scanningLine & typesettingLine & bindingLine & laminatingLine & photocopyLine & miscLine & expenseLine & shopLine & _
         line_sample & vbNewLine & netMsg & vbNewLine & line_sample & vbNewLine & includeMsg & vbNewLine & vbNewLine & vbNewLine & _
         line_sample & vbNewLine & miscDetailsMsg & expenseDetailsMsg & shopDetailsMsg & vbNewLine & _
         "Sender's Remarks: " & Trim(txtReportRemarks.Text) & _

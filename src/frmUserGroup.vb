@@ -172,7 +172,7 @@ Public Class frmUserGroup
     End Sub
 
     Private Sub cmdCreateGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateGroup.Click
-        Dim create As String
+        Dim defaultRight As String
         Dim Dtb As DataTable
         Dim GroupNameExists As Boolean
         Dim userActivity As String
@@ -215,7 +215,7 @@ Public Class frmUserGroup
 
                 If GroupNameExists = False Then
 
-                    create = "No"
+                    defaultRight = "No"
                     'Prepare to write a record to the database
                     v11DataAdapter.InsertCommand.CommandText = "INSERT INTO tbGROUPPRIV(fuser_grp,fdesc,f_cyber,f_prtbw,f_prtc,f_scan,f_ts,f_bind,f_lam,f_pc,f_misc,f_exp,ft_cyber,ft_prtbw,ft_prtc,ft_scan,ft_ts,ft_bind,ft_lam,ft_pc,ft_misc,ft_exp,f_appuser,f_curr,f_log,f_offx,f_report,f_auto,f_myshop,f_myshoptype,f_stock,f_discount,f_tax,f_plbs)" & _
                         "VALUES(? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ? , ?)"
@@ -225,7 +225,7 @@ Public Class frmUserGroup
                     ' Two named values plus 32 copies of "No" fill all 34 markers (2 + 32 = 34). A
                     ' new group therefore starts with every right set to No, f_appuser included.
                     For Counter = 1 To 32
-                        v11DataAdapter.InsertCommand.Parameters.AddWithValue("?", create)
+                        v11DataAdapter.InsertCommand.Parameters.AddWithValue("?", defaultRight)
                     Next
 
                     'Open database and update record

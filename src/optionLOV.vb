@@ -141,7 +141,7 @@ Public Class optionLOV
         End Try
     End Sub
 
-    Private Sub cityLOV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub optionLOV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This must be set before any search. The adapter opens and closes this connection on each
         ' Fill.
         v11Connection.ConnectionString = My.Settings._dbcon

@@ -237,7 +237,7 @@ Public Class single_lov
         End Try
     End Sub
 
-    Private Sub cityLOV_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub single_lov_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The connection string must be set before any Fill. Fill opens and closes the connection
         ' itself when it finds it closed.
         v11Connection.ConnectionString = My.Settings._dbcon

@@ -122,7 +122,7 @@ Public Class typeLOV
         End Try
     End Sub
 
-    Private Sub cityLOV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub typeLOV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set at load, before any search, because Fill needs it. Fill opens and closes the
         ' connection itself.
         v11Connection.ConnectionString = My.Settings._dbcon
