@@ -11,7 +11,7 @@ Public Class Photocopy_Types
             Return "Photocopy Types.rpt"
         End Get
         Set(ByVal value As String)
-            '不做任何事
+            ' Do nothing
         End Set
     End Property
     Public Overrides Property NewGenerator() As Boolean
@@ -19,7 +19,7 @@ Public Class Photocopy_Types
             Return True
         End Get
         Set(ByVal value As Boolean)
-            '不做任何事
+            ' Do nothing
         End Set
     End Property
     ''' <summary>
@@ -31,7 +31,7 @@ Public Class Photocopy_Types
             Return "TelteNia.Photocopy Types.rpt"
         End Get
         Set(ByVal value As String)
-            '不做任何事
+            ' Do nothing
         End Set
     End Property
     ''' <summary>
